@@ -1,0 +1,774 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_seekservice
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekservice))
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton
+        Me.GroupBox = New System.Windows.Forms.GroupBox
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.TxtSeek = New System.Windows.Forms.TextBox
+        Me.GridControl = New DevExpress.XtraGrid.GridControl
+        Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.Docno = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Contractno = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Arname = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Artel = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.BtnSeek = New System.Windows.Forms.Button
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.TxtBeginday = New DevExpress.XtraEditors.DateEdit
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.TxtEndday = New DevExpress.XtraEditors.DateEdit
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.GridControlDetail = New DevExpress.XtraGrid.GridControl
+        Me.GridViewDetail = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.Days = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Servicecode = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.RepositoryItemButtonEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+        Me.Servicedes = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Quan = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.RepositoryItemCalcEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+        Me.Price = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Total = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Status = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.RepositoryItemComboBox1 = New DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+        Me.RefNo = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Docno2 = New DevExpress.XtraGrid.Columns.GridColumn
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.ToolStrip.SuspendLayout()
+        Me.GroupBox.SuspendLayout()
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridControlDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridViewDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemComboBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripClear, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(842, 31)
+        Me.ToolStrip.TabIndex = 1
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"), System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(80, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)  "
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(80, 28)
+        Me.ToolStripExit.Text = "ออก (F9) "
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'GroupBox
+        '
+        Me.GroupBox.Controls.Add(Me.RadioButton4)
+        Me.GroupBox.Controls.Add(Me.RadioButton3)
+        Me.GroupBox.Controls.Add(Me.RadioButton2)
+        Me.GroupBox.Controls.Add(Me.RadioButton1)
+        Me.GroupBox.Location = New System.Drawing.Point(12, 34)
+        Me.GroupBox.Name = "GroupBox"
+        Me.GroupBox.Size = New System.Drawing.Size(220, 110)
+        Me.GroupBox.TabIndex = 2
+        Me.GroupBox.TabStop = False
+        Me.GroupBox.Text = "เงื่อนไข"
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = True
+        Me.RadioButton4.Location = New System.Drawing.Point(14, 87)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.Size = New System.Drawing.Size(117, 17)
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "ค้นจากเลขที่เอกสาร"
+        Me.RadioButton4.UseVisualStyleBackColor = True
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(14, 64)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(79, 17)
+        Me.RadioButton3.TabIndex = 2
+        Me.RadioButton3.Text = "ค้นจากวันที่"
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(14, 43)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(111, 17)
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Text = "ค้นจากเลขที่สัญญา"
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.Location = New System.Drawing.Point(14, 20)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(119, 17)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "ค้นจากชื่อผู้ทำสัญญา"
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(239, 106)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(131, 13)
+        Me.Label1.TabIndex = 19
+        Me.Label1.Text = "รายละเอียดที่ต้องการค้นหา"
+        '
+        'TxtSeek
+        '
+        Me.TxtSeek.Location = New System.Drawing.Point(239, 122)
+        Me.TxtSeek.Name = "TxtSeek"
+        Me.TxtSeek.Size = New System.Drawing.Size(509, 20)
+        Me.TxtSeek.TabIndex = 18
+        '
+        'GridControl
+        '
+        Me.GridControl.EmbeddedNavigator.Name = ""
+        Me.GridControl.Location = New System.Drawing.Point(12, 149)
+        Me.GridControl.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Office2003
+        Me.GridControl.MainView = Me.GridView
+        Me.GridControl.Name = "GridControl"
+        Me.GridControl.Size = New System.Drawing.Size(818, 239)
+        Me.GridControl.TabIndex = 21
+        Me.GridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView})
+        '
+        'GridView
+        '
+        Me.GridView.Appearance.ColumnFilterButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.ColumnFilterButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseBackColor = True
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseBorderColor = True
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseForeColor = True
+        Me.GridView.Appearance.ColumnFilterButtonActive.BackColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(154, Byte), Integer), CType(CType(190, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.BorderColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.ColumnFilterButtonActive.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseBackColor = True
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseBorderColor = True
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseForeColor = True
+        Me.GridView.Appearance.Empty.BackColor = System.Drawing.Color.Azure
+        Me.GridView.Appearance.Empty.Options.UseBackColor = True
+        Me.GridView.Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(215, Byte), Integer))
+        Me.GridView.Appearance.EvenRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.EvenRow.Options.UseBackColor = True
+        Me.GridView.Appearance.EvenRow.Options.UseForeColor = True
+        Me.GridView.Appearance.FilterCloseButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FilterCloseButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.FilterCloseButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FilterCloseButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FilterCloseButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.FilterCloseButton.Options.UseBackColor = True
+        Me.GridView.Appearance.FilterCloseButton.Options.UseBorderColor = True
+        Me.GridView.Appearance.FilterCloseButton.Options.UseForeColor = True
+        Me.GridView.Appearance.FilterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridView.Appearance.FilterPanel.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FilterPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.FilterPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.FixedLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(156, Byte), Integer))
+        Me.GridView.Appearance.FixedLine.Options.UseBackColor = True
+        Me.GridView.Appearance.FocusedCell.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FocusedCell.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FocusedCell.Options.UseBackColor = True
+        Me.GridView.Appearance.FocusedCell.Options.UseForeColor = True
+        Me.GridView.Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(197, Byte), Integer))
+        Me.GridView.Appearance.FocusedRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FocusedRow.Options.UseBackColor = True
+        Me.GridView.Appearance.FocusedRow.Options.UseForeColor = True
+        Me.GridView.Appearance.FooterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FooterPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.FooterPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FooterPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FooterPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.FooterPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.FooterPanel.Options.UseBorderColor = True
+        Me.GridView.Appearance.FooterPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupButton.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupButton.Options.UseBorderColor = True
+        Me.GridView.Appearance.GroupButton.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupFooter.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupFooter.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupFooter.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupFooter.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupFooter.Options.UseBorderColor = True
+        Me.GridView.Appearance.GroupFooter.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridView.Appearance.GroupPanel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.GroupPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupRow.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupRow.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
+        Me.GridView.Appearance.GroupRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupRow.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupRow.Options.UseBorderColor = True
+        Me.GridView.Appearance.GroupRow.Options.UseFont = True
+        Me.GridView.Appearance.GroupRow.Options.UseForeColor = True
+        Me.GridView.Appearance.HeaderPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.HeaderPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.HeaderPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.HeaderPanel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView.Appearance.HeaderPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.HeaderPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.HeaderPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.HeaderPanel.Options.UseBorderColor = True
+        Me.GridView.Appearance.HeaderPanel.Options.UseFont = True
+        Me.GridView.Appearance.HeaderPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(106, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.HideSelectionRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.HideSelectionRow.Options.UseBackColor = True
+        Me.GridView.Appearance.HideSelectionRow.Options.UseForeColor = True
+        Me.GridView.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridView.Appearance.HorzLine.Options.UseBackColor = True
+        Me.GridView.Appearance.OddRow.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.OddRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.OddRow.Options.UseBackColor = True
+        Me.GridView.Appearance.OddRow.Options.UseForeColor = True
+        Me.GridView.Appearance.Preview.BackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridView.Appearance.Preview.ForeColor = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(129, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridView.Appearance.Preview.Options.UseBackColor = True
+        Me.GridView.Appearance.Preview.Options.UseForeColor = True
+        Me.GridView.Appearance.Row.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.Row.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.Row.Options.UseBackColor = True
+        Me.GridView.Appearance.Row.Options.UseForeColor = True
+        Me.GridView.Appearance.RowSeparator.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.RowSeparator.Options.UseBackColor = True
+        Me.GridView.Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(69, Byte), Integer), CType(CType(126, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.GridView.Appearance.SelectedRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.SelectedRow.Options.UseBackColor = True
+        Me.GridView.Appearance.SelectedRow.Options.UseForeColor = True
+        Me.GridView.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridView.Appearance.VertLine.Options.UseBackColor = True
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Docno, Me.Contractno, Me.Arname, Me.Artel})
+        Me.GridView.GridControl = Me.GridControl
+        Me.GridView.Name = "GridView"
+        Me.GridView.OptionsBehavior.AutoPopulateColumns = False
+        Me.GridView.OptionsCustomization.AllowColumnMoving = False
+        Me.GridView.OptionsCustomization.AllowColumnResizing = False
+        Me.GridView.OptionsCustomization.AllowGroup = False
+        Me.GridView.OptionsView.EnableAppearanceEvenRow = True
+        Me.GridView.OptionsView.EnableAppearanceOddRow = True
+        Me.GridView.OptionsView.ShowGroupPanel = False
+        Me.GridView.PaintStyleName = "Office2003"
+        '
+        'Docno
+        '
+        Me.Docno.Caption = "เลขที่เอกสาร"
+        Me.Docno.FieldName = "Docno"
+        Me.Docno.Name = "Docno"
+        Me.Docno.OptionsColumn.AllowEdit = False
+        Me.Docno.OptionsColumn.AllowFocus = False
+        Me.Docno.Visible = True
+        Me.Docno.VisibleIndex = 0
+        Me.Docno.Width = 100
+        '
+        'Contractno
+        '
+        Me.Contractno.Caption = "เลขที่สัญญา"
+        Me.Contractno.FieldName = "Contractno"
+        Me.Contractno.Name = "Contractno"
+        Me.Contractno.OptionsColumn.AllowEdit = False
+        Me.Contractno.OptionsColumn.AllowFocus = False
+        Me.Contractno.Visible = True
+        Me.Contractno.VisibleIndex = 1
+        Me.Contractno.Width = 99
+        '
+        'Arname
+        '
+        Me.Arname.Caption = "ชื่อผู้ทำสัญญา"
+        Me.Arname.FieldName = "Arname"
+        Me.Arname.Name = "Arname"
+        Me.Arname.OptionsColumn.AllowEdit = False
+        Me.Arname.OptionsColumn.AllowFocus = False
+        Me.Arname.Visible = True
+        Me.Arname.VisibleIndex = 2
+        Me.Arname.Width = 206
+        '
+        'Artel
+        '
+        Me.Artel.Caption = "เบอร์โทร"
+        Me.Artel.FieldName = "Artel"
+        Me.Artel.Name = "Artel"
+        Me.Artel.OptionsColumn.AllowEdit = False
+        Me.Artel.OptionsColumn.AllowFocus = False
+        Me.Artel.Visible = True
+        Me.Artel.VisibleIndex = 3
+        Me.Artel.Width = 123
+        '
+        'BtnSeek
+        '
+        Me.BtnSeek.Image = CType(resources.GetObject("BtnSeek.Image"), System.Drawing.Image)
+        Me.BtnSeek.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnSeek.Location = New System.Drawing.Point(756, 110)
+        Me.BtnSeek.Name = "BtnSeek"
+        Me.BtnSeek.Size = New System.Drawing.Size(75, 35)
+        Me.BtnSeek.TabIndex = 20
+        Me.BtnSeek.Text = "ค้น (F7)"
+        Me.BtnSeek.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnSeek.UseVisualStyleBackColor = True
+        '
+        'TxtBeginday
+        '
+        Me.TxtBeginday.EditValue = Nothing
+        Me.TxtBeginday.Location = New System.Drawing.Point(320, 122)
+        Me.TxtBeginday.Name = "TxtBeginday"
+        Me.TxtBeginday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtBeginday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtBeginday.Size = New System.Drawing.Size(132, 20)
+        Me.TxtBeginday.TabIndex = 51
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label2.Location = New System.Drawing.Point(239, 126)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(55, 13)
+        Me.Label2.TabIndex = 52
+        Me.Label2.Text = "ตั้งแต่วันที่"
+        '
+        'TxtEndday
+        '
+        Me.TxtEndday.EditValue = Nothing
+        Me.TxtEndday.Location = New System.Drawing.Point(504, 122)
+        Me.TxtEndday.Name = "TxtEndday"
+        Me.TxtEndday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtEndday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtEndday.Size = New System.Drawing.Size(132, 20)
+        Me.TxtEndday.TabIndex = 53
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label3.Location = New System.Drawing.Point(458, 126)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(40, 13)
+        Me.Label3.TabIndex = 54
+        Me.Label3.Text = "ถึงวันที่"
+        '
+        'GridControlDetail
+        '
+        Me.GridControlDetail.EmbeddedNavigator.Name = ""
+        Me.GridControlDetail.Location = New System.Drawing.Point(12, 416)
+        Me.GridControlDetail.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Office2003
+        Me.GridControlDetail.MainView = Me.GridViewDetail
+        Me.GridControlDetail.Name = "GridControlDetail"
+        Me.GridControlDetail.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemComboBox1, Me.RepositoryItemCalcEdit1, Me.RepositoryItemButtonEdit1})
+        Me.GridControlDetail.Size = New System.Drawing.Size(825, 148)
+        Me.GridControlDetail.TabIndex = 55
+        Me.GridControlDetail.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridViewDetail})
+        '
+        'GridViewDetail
+        '
+        Me.GridViewDetail.Appearance.ColumnFilterButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.ColumnFilterButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewDetail.Appearance.ColumnFilterButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.ColumnFilterButton.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.ColumnFilterButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewDetail.Appearance.ColumnFilterButton.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.ColumnFilterButton.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.ColumnFilterButton.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.BackColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(154, Byte), Integer), CType(CType(190, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.BorderColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.ColumnFilterButtonActive.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.Empty.BackColor = System.Drawing.Color.Azure
+        Me.GridViewDetail.Appearance.Empty.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(215, Byte), Integer))
+        Me.GridViewDetail.Appearance.EvenRow.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.EvenRow.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.EvenRow.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.FilterCloseButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.FilterCloseButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewDetail.Appearance.FilterCloseButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.FilterCloseButton.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.FilterCloseButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewDetail.Appearance.FilterCloseButton.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.FilterCloseButton.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.FilterCloseButton.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.FilterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridViewDetail.Appearance.FilterPanel.ForeColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.FilterPanel.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.FilterPanel.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.FixedLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(156, Byte), Integer))
+        Me.GridViewDetail.Appearance.FixedLine.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.FocusedCell.BackColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.FocusedCell.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.FocusedCell.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.FocusedCell.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(197, Byte), Integer))
+        Me.GridViewDetail.Appearance.FocusedRow.ForeColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.FocusedRow.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.FocusedRow.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.FooterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.FooterPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewDetail.Appearance.FooterPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.FooterPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.FooterPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewDetail.Appearance.FooterPanel.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.FooterPanel.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.FooterPanel.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.GroupButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupButton.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.GroupButton.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.GroupButton.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.GroupButton.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.GroupFooter.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupFooter.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupFooter.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.GroupFooter.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.GroupFooter.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.GroupFooter.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.GroupPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupPanel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupPanel.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.GroupPanel.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.GroupRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupRow.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewDetail.Appearance.GroupRow.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
+        Me.GridViewDetail.Appearance.GroupRow.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.GroupRow.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.GroupRow.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.GroupRow.Options.UseFont = True
+        Me.GridViewDetail.Appearance.GroupRow.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.HeaderPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.HeaderPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewDetail.Appearance.HeaderPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewDetail.Appearance.HeaderPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.HeaderPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewDetail.Appearance.HeaderPanel.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.HeaderPanel.Options.UseBorderColor = True
+        Me.GridViewDetail.Appearance.HeaderPanel.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(106, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewDetail.Appearance.HideSelectionRow.ForeColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.HideSelectionRow.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.HideSelectionRow.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridViewDetail.Appearance.HorzLine.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.OddRow.BackColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.OddRow.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.OddRow.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.OddRow.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.Preview.BackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridViewDetail.Appearance.Preview.ForeColor = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(129, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridViewDetail.Appearance.Preview.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.Preview.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.Row.BackColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.Row.ForeColor = System.Drawing.Color.Black
+        Me.GridViewDetail.Appearance.Row.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.Row.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.RowSeparator.BackColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.RowSeparator.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(69, Byte), Integer), CType(CType(126, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.GridViewDetail.Appearance.SelectedRow.ForeColor = System.Drawing.Color.White
+        Me.GridViewDetail.Appearance.SelectedRow.Options.UseBackColor = True
+        Me.GridViewDetail.Appearance.SelectedRow.Options.UseForeColor = True
+        Me.GridViewDetail.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridViewDetail.Appearance.VertLine.Options.UseBackColor = True
+        Me.GridViewDetail.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Days, Me.Servicecode, Me.Servicedes, Me.Quan, Me.Price, Me.Total, Me.Status, Me.RefNo, Me.Docno2})
+        Me.GridViewDetail.GridControl = Me.GridControlDetail
+        Me.GridViewDetail.Name = "GridViewDetail"
+        Me.GridViewDetail.OptionsBehavior.AutoPopulateColumns = False
+        Me.GridViewDetail.OptionsCustomization.AllowColumnMoving = False
+        Me.GridViewDetail.OptionsCustomization.AllowFilter = False
+        Me.GridViewDetail.OptionsCustomization.AllowGroup = False
+        Me.GridViewDetail.OptionsNavigation.AutoFocusNewRow = True
+        Me.GridViewDetail.OptionsView.EnableAppearanceEvenRow = True
+        Me.GridViewDetail.OptionsView.EnableAppearanceOddRow = True
+        Me.GridViewDetail.OptionsView.ShowGroupPanel = False
+        Me.GridViewDetail.OptionsView.ShowIndicator = False
+        Me.GridViewDetail.PaintStyleName = "Office2003"
+        '
+        'Days
+        '
+        Me.Days.Caption = "วันที่"
+        Me.Days.FieldName = "Days"
+        Me.Days.Name = "Days"
+        Me.Days.OptionsColumn.AllowEdit = False
+        Me.Days.OptionsColumn.AllowFocus = False
+        Me.Days.OptionsColumn.ReadOnly = True
+        Me.Days.Visible = True
+        Me.Days.VisibleIndex = 0
+        Me.Days.Width = 98
+        '
+        'Servicecode
+        '
+        Me.Servicecode.Caption = "รหัสการติดต่อ"
+        Me.Servicecode.ColumnEdit = Me.RepositoryItemButtonEdit1
+        Me.Servicecode.FieldName = "Servicecode"
+        Me.Servicecode.Name = "Servicecode"
+        Me.Servicecode.OptionsColumn.AllowEdit = False
+        Me.Servicecode.OptionsColumn.AllowFocus = False
+        Me.Servicecode.OptionsColumn.ReadOnly = True
+        Me.Servicecode.Visible = True
+        Me.Servicecode.VisibleIndex = 1
+        Me.Servicecode.Width = 96
+        '
+        'RepositoryItemButtonEdit1
+        '
+        Me.RepositoryItemButtonEdit1.AutoHeight = False
+        Me.RepositoryItemButtonEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.RepositoryItemButtonEdit1.Name = "RepositoryItemButtonEdit1"
+        '
+        'Servicedes
+        '
+        Me.Servicedes.Caption = "รายละเอียด"
+        Me.Servicedes.FieldName = "Servicedes"
+        Me.Servicedes.Name = "Servicedes"
+        Me.Servicedes.OptionsColumn.AllowEdit = False
+        Me.Servicedes.OptionsColumn.AllowFocus = False
+        Me.Servicedes.OptionsColumn.ReadOnly = True
+        Me.Servicedes.Visible = True
+        Me.Servicedes.VisibleIndex = 2
+        Me.Servicedes.Width = 219
+        '
+        'Quan
+        '
+        Me.Quan.Caption = "จำนวน"
+        Me.Quan.ColumnEdit = Me.RepositoryItemCalcEdit1
+        Me.Quan.FieldName = "Quan"
+        Me.Quan.Name = "Quan"
+        Me.Quan.OptionsColumn.AllowEdit = False
+        Me.Quan.OptionsColumn.AllowFocus = False
+        Me.Quan.OptionsColumn.ReadOnly = True
+        Me.Quan.Visible = True
+        Me.Quan.VisibleIndex = 3
+        Me.Quan.Width = 65
+        '
+        'RepositoryItemCalcEdit1
+        '
+        Me.RepositoryItemCalcEdit1.AutoHeight = False
+        Me.RepositoryItemCalcEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit1.DisplayFormat.FormatString = "n2"
+        Me.RepositoryItemCalcEdit1.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.RepositoryItemCalcEdit1.EditFormat.FormatString = "n2"
+        Me.RepositoryItemCalcEdit1.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.RepositoryItemCalcEdit1.Name = "RepositoryItemCalcEdit1"
+        '
+        'Price
+        '
+        Me.Price.Caption = "ราคา/@"
+        Me.Price.ColumnEdit = Me.RepositoryItemCalcEdit1
+        Me.Price.FieldName = "Price"
+        Me.Price.Name = "Price"
+        Me.Price.OptionsColumn.AllowEdit = False
+        Me.Price.OptionsColumn.AllowFocus = False
+        Me.Price.OptionsColumn.ReadOnly = True
+        Me.Price.Visible = True
+        Me.Price.VisibleIndex = 4
+        Me.Price.Width = 82
+        '
+        'Total
+        '
+        Me.Total.Caption = "รวมเงิน"
+        Me.Total.ColumnEdit = Me.RepositoryItemCalcEdit1
+        Me.Total.DisplayFormat.FormatString = "n2"
+        Me.Total.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.Total.FieldName = "Total"
+        Me.Total.Name = "Total"
+        Me.Total.OptionsColumn.AllowEdit = False
+        Me.Total.OptionsColumn.AllowFocus = False
+        Me.Total.OptionsColumn.ReadOnly = True
+        Me.Total.SummaryItem.FieldName = "Paymoney"
+        Me.Total.SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        Me.Total.Visible = True
+        Me.Total.VisibleIndex = 5
+        Me.Total.Width = 91
+        '
+        'Status
+        '
+        Me.Status.Caption = "สถานะ"
+        Me.Status.ColumnEdit = Me.RepositoryItemComboBox1
+        Me.Status.FieldName = "Status"
+        Me.Status.Name = "Status"
+        Me.Status.OptionsColumn.AllowEdit = False
+        Me.Status.OptionsColumn.AllowFocus = False
+        Me.Status.OptionsColumn.ReadOnly = True
+        Me.Status.Visible = True
+        Me.Status.VisibleIndex = 7
+        Me.Status.Width = 72
+        '
+        'RepositoryItemComboBox1
+        '
+        Me.RepositoryItemComboBox1.AutoHeight = False
+        Me.RepositoryItemComboBox1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemComboBox1.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemComboBox1.Items.AddRange(New Object() {"Y=ชำระแล้ว", "N=ค้างชำระ"})
+        Me.RepositoryItemComboBox1.Name = "RepositoryItemComboBox1"
+        '
+        'RefNo
+        '
+        Me.RefNo.Caption = "อ้างถึงเลขที่ใบเสร็จ"
+        Me.RefNo.FieldName = "RefNo"
+        Me.RefNo.Name = "RefNo"
+        Me.RefNo.OptionsColumn.AllowEdit = False
+        Me.RefNo.OptionsColumn.AllowFocus = False
+        Me.RefNo.OptionsColumn.ReadOnly = True
+        Me.RefNo.Visible = True
+        Me.RefNo.VisibleIndex = 6
+        Me.RefNo.Width = 100
+        '
+        'Docno2
+        '
+        Me.Docno2.Caption = "Docno2"
+        Me.Docno2.FieldName = "Docno"
+        Me.Docno2.Name = "Docno2"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(16, 394)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(131, 13)
+        Me.Label4.TabIndex = 56
+        Me.Label4.Text = "รายละเอียดที่ต้องการค้นหา"
+        '
+        'Frm_seekservice
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(842, 571)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.GridControlDetail)
+        Me.Controls.Add(Me.TxtEndday)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.TxtBeginday)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.GridControl)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.TxtSeek)
+        Me.Controls.Add(Me.BtnSeek)
+        Me.Controls.Add(Me.GroupBox)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_seekservice"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "ค้นหาข้อมูลการบริการติดตามหนี้"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        Me.GroupBox.ResumeLayout(False)
+        Me.GroupBox.PerformLayout()
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridControlDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridViewDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemComboBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtSeek As System.Windows.Forms.TextBox
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Contractno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents TxtBeginday As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TxtEndday As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Artel As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Arname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Docno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridControlDetail As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewDetail As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Days As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Servicecode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemButtonEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Servicedes As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Quan As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCalcEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents Price As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Total As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Status As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox1 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents RefNo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Docno2 As DevExpress.XtraGrid.Columns.GridColumn
+End Class
