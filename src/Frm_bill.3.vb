@@ -6,7 +6,7 @@ Partial Public Class Frm_bill
     Private Sub SetTemp()
         Try
 
-            myConn = New System.Data.OleDb.OleDbConnection(myStrConn)
+            myConn = New OleDb.OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
             myConn.Open()
 

@@ -2,6 +2,41 @@ Imports System.Data.OleDb
 Partial Public Class Frm_car
     Inherits System.Windows.Forms.Form
 
+    Private Sub Frm_car_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            SendKeys.SendWait("{Tab}")
+        ElseIf e.KeyCode = Keys.Down Then
+            SendKeys.SendWait("{Tab}")
+        ElseIf e.KeyCode = Keys.Up Then
+            SendKeys.SendWait("+{Tab}")
+        ElseIf e.KeyCode = Keys.F2 Then
+            Call SaveData()
+        ElseIf e.KeyCode = Keys.F3 Then
+            Call DeleteData()
+        ElseIf e.KeyCode = Keys.F4 Then
+            Call ClearText()
+        ElseIf e.KeyCode = Keys.F5 Then
+            Call PrintData()
+        ElseIf e.KeyCode = Keys.F6 Then
+            Call DesignReport()
+        ElseIf e.KeyCode = Keys.F9 Then
+            Me.Close()
+        End If
+    End Sub
+    Private Sub Frm_car_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        If e.KeyChar = Chr(13) Then e.Handled = True
+    End Sub
+    Private Sub Frm_car_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.ToolTip.SetToolTip(BtnSeekCar, "ค้นหาข้อมูล")
+        Me.ToolTip.SetToolTip(BtnSeekCar_code, "ค้นหาข้อมูล")
+        Me.ToolTip.SetToolTip(BtnSeekCar_brandcode, "ค้นหาข้อมูล")
+        Me.ToolTip.SetToolTip(BtnSeekArcard, "ค้นหาข้อมูล")
+        Me.ToolTip.SetToolTip(BtnSeekCar_locationcode, "ค้นหาข้อมูล")
+        Me.ToolTip.SetToolTip(BtnOpenCar_pictpath, "เลือกแฟ้ม")
+        Call CleckPermission()
+        Call ClearText()
+    End Sub
+
     ' กำหนดสิทธิปุ่มควบคุม
 
     Private Sub CleckPermission()

@@ -44,10 +44,10 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub CleckPermission()
-        Dim myComm As New Data.OleDb.OleDbCommand
+        Dim myComm As New OleDb.OleDbCommand
         Dim myFormName As String
         Dim mysql As String
-        Dim myReader As Data.OleDb.OleDbDataReader
+        Dim myReader As OleDb.OleDbDataReader
         myFormName = Me.Name
         Try
             With myConn
@@ -109,18 +109,18 @@ Public Class Frm_directmail
 
     Private Sub SetTemp()
         Dim I As Integer
-        Dim myAdept As Data.OleDb.OleDbDataAdapter
+        Dim myAdept As OleDb.OleDbDataAdapter
         Dim myDS As Data.DataSet
         Dim mysql As String
 
         Try
-            myConn = New Data.OleDb.OleDbConnection(myStrConn)
+            myConn = New OleDb.OleDbConnection(myStrConn)
             If myConn.State = 1 Then myConn.Close()
             myConn.Open()
             ' This query is used to give the grid the columns of Directmaildetail. The 21 blank
             ' rows below then give the user empty lines to type into.
             mysql = "Select * From Directmaildetail  Where Directmailcode='Blank'"
-            myAdept = New Data.OleDb.OleDbDataAdapter(mysql, myConn)
+            myAdept = New OleDb.OleDbDataAdapter(mysql, myConn)
             myDS = New Data.DataSet
             myDS.Clear()
             myAdept.Fill(myDS, "Directmaildetail")
@@ -147,15 +147,15 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub SaveData()
-        Dim mySqlComm As Data.OleDb.OleDbCommand
+        Dim mySqlComm As OleDb.OleDbCommand
         Dim mysql As String
-        Dim myReader As Data.OleDb.OleDbDataReader
+        Dim myReader As OleDb.OleDbDataReader
 
         Try
             ' Save is refused only when the user may neither add nor edit. AddData and EditData
             ' then each check their own right.
             If mCanadd = False And mCanedit = False Then Exit Sub
-            mySqlComm = New Data.OleDb.OleDbCommand
+            mySqlComm = New OleDb.OleDbCommand
             With myConn
                 If .State = 1 Then .Close()
                 .ConnectionString = myStrConn
@@ -189,12 +189,12 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub AddData()
-        Dim mySqlComm As Data.OleDb.OleDbCommand
+        Dim mySqlComm As OleDb.OleDbCommand
         Dim mysql As String
         Dim I As Integer
-        Dim myTrans As Data.OleDb.OleDbTransaction
+        Dim myTrans As OleDb.OleDbTransaction
         If mCanadd = False Then Exit Sub
-        mySqlComm = New Data.OleDb.OleDbCommand
+        mySqlComm = New OleDb.OleDbCommand
         If TxtDirectmailcode.Text.Length = 0 Then
             MessageBox.Show("ไม่มีการป้อนรหัสการพิมพ์ โปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -269,12 +269,12 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub EditData()
-        Dim mySqlComm As Data.OleDb.OleDbCommand
+        Dim mySqlComm As OleDb.OleDbCommand
         Dim mysql As String
         Dim I As Integer
-        Dim myTrans As Data.OleDb.OleDbTransaction
+        Dim myTrans As OleDb.OleDbTransaction
         If mCanedit = False Then Exit Sub
-        mySqlComm = New Data.OleDb.OleDbCommand
+        mySqlComm = New OleDb.OleDbCommand
         If TxtDirectmailcode.Text.Length = 0 Then
             MessageBox.Show("ไม่มีการป้อนรหัสการพิมพ์ โปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -365,12 +365,12 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub DeleteData()
-        Dim mySqlComm As Data.OleDb.OleDbCommand
+        Dim mySqlComm As OleDb.OleDbCommand
         Dim mysql As String
-        Dim myReader As Data.OleDb.OleDbDataReader
-        Dim myTrans As Data.OleDb.OleDbTransaction
+        Dim myReader As OleDb.OleDbDataReader
+        Dim myTrans As OleDb.OleDbTransaction
         If mCandelete = False Then Exit Sub
-        mySqlComm = New Data.OleDb.OleDbCommand
+        mySqlComm = New OleDb.OleDbCommand
         If TxtDirectmailcode.Text.Length = 0 Then
             MessageBox.Show("ไม่มีการป้อนรหัสการพิมพ์ โปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -440,7 +440,7 @@ Public Class Frm_directmail
 
     Private Sub PrintData()
         Dim mySql As String
-        Dim myAdept As Data.OleDb.OleDbDataAdapter
+        Dim myAdept As OleDb.OleDbDataAdapter
         Dim myDS As Data.DataSet
         Dim myFile As String
         Dim myReport As StiReport
@@ -467,7 +467,7 @@ Public Class Frm_directmail
                 mySql = "Select *,Araddr1_office As Araddr1s,Araddr2_office As Araddr2s From View_directmail  "
                 mySql = mySql & "  Where Directmailcode=? "
             End If
-            myAdept = New Data.OleDb.OleDbDataAdapter(mySql, myConn)
+            myAdept = New OleDb.OleDbDataAdapter(mySql, myConn)
             myAdept.SelectCommand.Parameters.AddWithValue("@Directmailcode", TxtDirectmailcode.Text)
             myDS = New Data.DataSet
             myAdept.Fill(myDS, "View_directmail")
@@ -502,12 +502,12 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub DesignReport()
-        Dim myAdept As Data.OleDb.OleDbDataAdapter
+        Dim myAdept As OleDb.OleDbDataAdapter
         Dim myDS As Data.DataSet
         Dim myFile As String
         Dim myReport As StiReport
         Dim mySql As String
-        Dim myTrans As Data.OleDb.OleDbTransaction
+        Dim myTrans As OleDb.OleDbTransaction
         If mCandesign = False Then Exit Sub
         myReport = New StiReport
         Try
@@ -520,7 +520,7 @@ Public Class Frm_directmail
             End With
             mySql = "Select * From View_directmail  Where Directmailcode=? "
 
-            myAdept = New Data.OleDb.OleDbDataAdapter(mySql, myConn)
+            myAdept = New OleDb.OleDbDataAdapter(mySql, myConn)
             myAdept.SelectCommand.Parameters.AddWithValue("@Directmailcode", TxtDirectmailcode.Text)
             myDS = New Data.DataSet
             myAdept.Fill(myDS, "View_directmail")
@@ -590,11 +590,11 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub ShowService(ByVal SeekCode As String)
-        Dim myComm As New Data.OleDb.OleDbCommand
-        Dim myAdept As Data.OleDb.OleDbDataAdapter
+        Dim myComm As New OleDb.OleDbCommand
+        Dim myAdept As OleDb.OleDbDataAdapter
         Dim myDS As Data.DataSet
         Dim mysql As String
-        Dim myReader As Data.OleDb.OleDbDataReader
+        Dim myReader As OleDb.OleDbDataReader
 
         Try
             ' An empty code does nothing, so tabbing out of a blank code box leaves the form as it
@@ -624,7 +624,7 @@ Public Class Frm_directmail
                 myReader.Close()
 
                 mysql = "Select * From Directmaildetail  Where Directmailcode=? "
-                myAdept = New Data.OleDb.OleDbDataAdapter(mysql, myConn)
+                myAdept = New OleDb.OleDbDataAdapter(mysql, myConn)
                 myAdept.SelectCommand.Parameters.AddWithValue("@Directmailcode", SeekCode)
                 myDS = New Data.DataSet
                 myDS.Clear()
@@ -662,9 +662,9 @@ Public Class Frm_directmail
     End Sub
 
     Private Sub ShowArhistory(ByVal SeekCode As String)
-        Dim mySqlComm As New Data.OleDb.OleDbCommand
+        Dim mySqlComm As New OleDb.OleDbCommand
         Dim mysql As String
-        Dim myReader As Data.OleDb.OleDbDataReader
+        Dim myReader As OleDb.OleDbDataReader
 
         Try
             ' An empty IDCard is ignored. An IDCard not found in Arhistory leaves the typed value

@@ -507,7 +507,7 @@ Partial Public Class Frm_loancard
             Trx.Commit()
             ' When the form is not cleared, the saved number stays in the box, and the next save
             ' finds the row and goes to EditData.
-            If mClearText = "Y" Then ClearText()
+            If myClearText = "Y" Then ClearText()
 
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -137,7 +137,7 @@ Partial Public Class Frm_property
             End With
 
             sqlstring = "Select * From Property where PropertyID=? Order By Refproduct"
-            adapter = New System.Data.OleDb.OleDbDataAdapter(sqlstring, myConn)
+            adapter = New OleDb.OleDbDataAdapter(sqlstring, myConn)
             adapter.SelectCommand.Parameters.AddWithValue("@PropertyID", TxtPropertyID.Text)
 
             DtsourceReport = New DataSet()
@@ -225,7 +225,7 @@ Partial Public Class Frm_property
             End With
 
             sqlstring = "Select * From Property where PropertyID=? Order By Refproduct"
-            adapter = New System.Data.OleDb.OleDbDataAdapter(sqlstring, myConn)
+            adapter = New OleDb.OleDbDataAdapter(sqlstring, myConn)
             adapter.SelectCommand.Parameters.AddWithValue("@PropertyID", TxtPropertyID.Text)
 
             DtsourceReport = New DataSet()

@@ -691,7 +691,7 @@ Public Class Frm_reppropertystock
 
     Private Sub DesignReport()
         Dim mSQL As String
-        Dim da As System.Data.OleDb.OleDbDataAdapter
+        Dim da As OleDb.OleDbDataAdapter
         Dim ds As DataSet
         Dim RptFilename As String
         Dim report As Stimulsoft.Report.StiReport
@@ -735,7 +735,7 @@ Public Class Frm_reppropertystock
                 mSQL = mSQL & " Order By PropertyID"
                 SubMainTable = "Property"
             End If
-            da = New System.Data.OleDb.OleDbDataAdapter(mSQL, myConn)
+            da = New OleDb.OleDbDataAdapter(mSQL, myConn)
             ds = New DataSet
             da.Fill(ds, SubMainTable)
 
