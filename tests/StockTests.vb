@@ -1,0 +1,77 @@
+Imports System.Reflection
+Imports NorsaTor
+
+' The four stock screens (cars, electronics, other goods, property) and their seek screens,
+' opened from the main window as a user does.
+Public Class StockTests
+    ' Writes rows the code tables hold before a job.
+    Private Sub Exec(ByVal ParamArray sqls() As String)
+        Using c As New OleDb.OleDbConnection(myStrConn)
+            c.Open()
+            For Each s As String In sqls
+                Call New OleDb.OleDbCommand(s, c).ExecuteNonQuery()
+            Next
+        End Using
+    End Sub
+
+    ' Answers the seek screen name with the first row found for seek (double-click picks it).
+    Private Sub Pick(ByVal ui As UiDriver, ByVal name As String, Optional ByVal seek As String = "")
+        ui.OnForm(name, Sub(f)
+                            f.Controls.Find("TxtSeek", True)(0).Text = seek
+                            CType(f.Controls.Find("BtnSeek", True)(0), Button).PerformClick()
+                            Dim view = f.GetType().GetProperty("GridView", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(f)
+                            view.PerformDoubleClick()
+                        End Sub)
+    End Sub
+
+    ' Moves the focus from one box to the next, as Tab does (the first box's Leave runs).
+    Private Sub Tab(ByVal from As Control, ByVal [to] As Control)
+        from.Focus()
+        [to].Focus()
+    End Sub
+
+    Private Sub CodeTables()
+        Exec("Insert Into Car_brand Values ('B1','TOYOTA')", "Insert Into Car_part Values ('P1','เก๋ง')",
+             "Insert Into Locationcode Values ('L1','สาขาหนึ่ง')", "Insert Into Accessorycode Values ('A1','ยางอะไหล่','1')",
+             "Insert Into Arhistory (IDCard,Artitle,Arname) Values ('3100','นาย','สมชาย')")
+    End Sub
+
+    Private Function OpenCar() As Frm_car
+        Main.mnuCar.PerformClick()
+        Return CType(Opened("Frm_car"), Frm_car)
+    End Function
+
+    Private Sub AddCar(ByVal ui As UiDriver, ByVal f As Frm_car, ByVal no As String, ByVal cost As Decimal)
+        f.TxtCar_machineno.Text = no
+        Pick(ui, "Frm_seekcarpart") : f.BtnSeekCar_code.PerformClick()
+        Pick(ui, "Frm_seekcarbrand") : f.BtnSeekCar_brandcode.PerformClick()
+        Pick(ui, "Frm_seeklocationcode") : f.BtnSeekCar_locationcode.PerformClick()
+        f.TabControl1.SelectedTab = f.TabPage4
+        Pick(ui, "Frm_seekarhistory") : f.BtnSeekPersonocc.PerformClick()
+        f.TabControl1.SelectedTab = f.TabPage1
+        f.TxtCar_cost.Value = cost
+        f.TxtFree_cost.Value = 5000
+        f.TxtOther_cost.Value = 2000
+        Tab(f.TxtOther_cost, f.TxtCar_model)
+        f.GridViewCaraccs.FocusedRowHandle = 0
+        Pick(ui, "Frm_seekaccessorycode") : f.RepositoryItemAccscode.PerformClick()
+        f.ToolStripSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub CarsAreAddedWithPickedCodesCostsAndAccessories()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            AddCar(ui, f, "M1", 300000)
+            AddCar(ui, f, "M2", 400000)
+            Dim cars As DataTable = Query("Select Car_part,Car_brand,Car_locationdes,Totalcost From Car Order By Car_machineno")
+            Assert.Equal({"เก๋ง", "TOYOTA", "สาขาหนึ่ง", "307000"}, cars.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Assert.Equal(407000D, cars.Rows(1)("Totalcost"))
+            Assert.Equal("ยางอะไหล่", Query("Select Accsdes From Caraccs Where Car_machineno='M2'").Rows(0)(0))
+            Assert.Equal("สมชาย", Query("Select Personoccname From CarOwn Where Car_machineno='M1'").Rows(0)(0))
+            Assert.Empty(ui.Messages.Where(Function(m) m.StartsWith("ไม่สามารถ")))
+        End Using
+    End Sub
+End Class
