@@ -74,4 +74,70 @@ Public Class StockTests
             Assert.Empty(ui.Messages.Where(Function(m) m.StartsWith("ไม่สามารถ")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ACarFoundThroughItsSeekScreenIsEdited()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            AddCar(ui, f, "M1", 300000)
+            AddCar(ui, f, "M2", 400000)
+            Pick(ui, "Frm_seekcar", "M2") : f.BtnSeekCar.PerformClick()
+            Assert.Equal("TOYOTA", f.TxtCar_brand.Text)
+            Assert.Equal("ยางอะไหล่", f.GridViewCaraccs.GetRowCellValue(0, "Accsdes"))
+            f.TxtCar_model.Focus()
+            f.TxtCar_model.Text = "VIOS"
+            f.TxtCar_cost.Value = 350000
+            Tab(f.TxtCar_cost, f.TxtCar_model)
+            f.ToolStripSave.PerformClick()
+            Dim car As DataRow = Query("Select * From Car Where Car_machineno='M2'").Rows(0)
+            Assert.Equal({"VIOS", "357000"}, {CStr(car("Car_model")), CStr(car("Totalcost"))})
+            Assert.Equal(1, Query("Select * From Caraccs Where Car_machineno='M2'").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACarFoundByItsMachineNumberOnLeaveIsDeleted()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            AddCar(ui, f, "M1", 300000)
+            AddCar(ui, f, "M2", 400000)
+            f.TxtCar_machineno.Text = "M1"
+            Tab(f.TxtCar_machineno, f.TxtCar_model)
+            Assert.Equal("สาขาหนึ่ง", f.TxtCar_locationdes.Text)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal({"M2"}, Query("Select Car_machineno From Car").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+            Assert.Empty(Query("Select * From Caraccs Where Car_machineno='M1'").Rows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACarIsPrinted()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            AddCar(ui, f, "M1", 300000)
+            f.TxtCar_machineno.Text = "M1"
+            Tab(f.TxtCar_machineno, f.TxtCar_model)
+            f.ToolStripPrint.PerformClick()
+            Dim report = Stimulsoft.Report.StiReport.LastReport
+            Assert.EndsWith("Rep_car.mrt", report.ReportFile)
+            Assert.Equal("M1", report.Tables("Car").Rows(0)("Car_machineno"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACarWithoutAMachineNumberIsRefused()
+        NewDatabase()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"ไม่มีการป้อนเลขเครื่องยนต์โปรดตรวจสอบ ! "}, ui.Messages.ToArray())
+            Assert.Empty(Query("Select * From Car").Rows)
+        End Using
+    End Sub
 End Class
