@@ -33,7 +33,8 @@ Public Class StockTests
     Private Sub CodeTables()
         Exec("Insert Into Car_brand Values ('B1','TOYOTA')", "Insert Into Car_part Values ('P1','เก๋ง')",
              "Insert Into Locationcode Values ('L1','สาขาหนึ่ง')", "Insert Into Accessorycode Values ('A1','ยางอะไหล่','1')",
-             "Insert Into Arhistory (IDCard,Artitle,Arname) Values ('3100','นาย','สมชาย')")
+             "Insert Into Arhistory (IDCard,Artitle,Arname) Values ('3100','นาย','สมชาย')",
+             "Insert Into Electronic_brand Values ('E1','SONY')", "Insert Into Electronic_part Values ('T1','ทีวี')")
     End Sub
 
     Private Function OpenCar() As Frm_car
@@ -138,6 +139,71 @@ Public Class StockTests
             f.ToolStripSave.PerformClick()
             Assert.Equal({"ไม่มีการป้อนเลขเครื่องยนต์โปรดตรวจสอบ ! "}, ui.Messages.ToArray())
             Assert.Empty(Query("Select * From Car").Rows)
+        End Using
+    End Sub
+
+    Private Function OpenElectronic() As Frm_electronic
+        Main.mnuElectronic.PerformClick()
+        Return CType(Opened("Frm_electronic"), Frm_electronic)
+    End Function
+
+    Private Sub AddElectronic(ByVal ui As UiDriver, ByVal f As Frm_electronic, ByVal sn As String, ByVal cost As Decimal)
+        f.TxtElectronic_SN.Text = sn
+        Pick(ui, "Frm_seekelectronicpart") : f.BtnSeekElectronic_code.PerformClick()
+        Pick(ui, "Frm_seekelectronicbrand") : f.BtnSeekElectronic_brandcode.PerformClick()
+        Pick(ui, "Frm_seeklocationcode") : f.BtnSeekElectronic_locationcode.PerformClick()
+        f.TxtElectronic_cost.Value = cost
+        f.TxtElectronic_price.Value = cost + 1000
+        f.ToolStripSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ElectronicsAreAddedWithPickedCodes()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_electronic = OpenElectronic()
+            AddElectronic(ui, f, "S1", 9000)
+            AddElectronic(ui, f, "S2", 12000)
+            Dim rows As DataTable = Query("Select Electronic_part,Electronic_brand,Electronic_locationdes,Electronic_price From Electronic Order By Electronic_SN")
+            Assert.Equal({"ทีวี", "SONY", "สาขาหนึ่ง", "10000"}, rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Assert.Equal(13000D, rows.Rows(1)("Electronic_price"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnElectronicFoundThroughItsSeekScreenIsEdited()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_electronic = OpenElectronic()
+            AddElectronic(ui, f, "S1", 9000)
+            AddElectronic(ui, f, "S2", 12000)
+            Pick(ui, "Frm_seekelectronic", "S2") : f.BtnSeekElectronic.PerformClick()
+            Assert.Equal("SONY", f.TxtElectronic_brand.Text)
+            f.TxtElectronic_model.Focus()
+            f.TxtElectronic_model.Text = "BRAVIA"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("BRAVIA", Query("Select Electronic_model From Electronic Where Electronic_SN='S2'").Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnElectronicFoundByItsSerialOnLeaveIsPrintedThenDeleted()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_electronic = OpenElectronic()
+            AddElectronic(ui, f, "S1", 9000)
+            AddElectronic(ui, f, "S2", 12000)
+            f.TxtElectronic_SN.Text = "S1"
+            Tab(f.TxtElectronic_SN, f.TxtElectronic_model)
+            Assert.Equal("ทีวี", f.TxtElectronic_part.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.EndsWith("Rep_Electronic.mrt", Stimulsoft.Report.StiReport.LastReport.ReportFile)
+            Assert.Equal("S1", Stimulsoft.Report.StiReport.LastReport.Tables("Electronic").Rows(0)("Electronic_SN"))
+            f.ToolStripDel.PerformClick()
+            Assert.Equal({"S2"}, Query("Select Electronic_SN From Electronic").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
         End Using
     End Sub
 End Class
