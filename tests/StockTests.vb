@@ -34,7 +34,8 @@ Public Class StockTests
         Exec("Insert Into Car_brand Values ('B1','TOYOTA')", "Insert Into Car_part Values ('P1','เก๋ง')",
              "Insert Into Locationcode Values ('L1','สาขาหนึ่ง')", "Insert Into Accessorycode Values ('A1','ยางอะไหล่','1')",
              "Insert Into Arhistory (IDCard,Artitle,Arname) Values ('3100','นาย','สมชาย')",
-             "Insert Into Electronic_brand Values ('E1','SONY')", "Insert Into Electronic_part Values ('T1','ทีวี')")
+             "Insert Into Electronic_brand Values ('E1','SONY')", "Insert Into Electronic_part Values ('T1','ทีวี')",
+             "Insert Into Other_brand Values ('O1','ยามาฮ่า')", "Insert Into Other_part Values ('Q1','เครื่องดนตรี')")
     End Sub
 
     Private Function OpenCar() As Frm_car
@@ -204,6 +205,71 @@ Public Class StockTests
             Assert.Equal("S1", Stimulsoft.Report.StiReport.LastReport.Tables("Electronic").Rows(0)("Electronic_SN"))
             f.ToolStripDel.PerformClick()
             Assert.Equal({"S2"}, Query("Select Electronic_SN From Electronic").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+        End Using
+    End Sub
+
+    Private Function OpenOther() As Frm_other
+        Main.mnuOther.PerformClick()
+        Return CType(Opened("Frm_other"), Frm_other)
+    End Function
+
+    Private Sub AddOther(ByVal ui As UiDriver, ByVal f As Frm_other, ByVal id As String, ByVal cost As Decimal)
+        f.TxtOtherID.Text = id
+        Pick(ui, "Frm_seekotherpart") : f.BtnSeekOther_code.PerformClick()
+        Pick(ui, "Frm_seekotherbrand") : f.BtnSeekOther_brandcode.PerformClick()
+        Pick(ui, "Frm_seeklocationcode") : f.BtnSeekOther_locationcode.PerformClick()
+        f.TxtOther_cost.Value = cost
+        f.TxtOther_price.Value = cost + 1000
+        f.ToolStripSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub OtherGoodsAreAddedWithPickedCodes()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_other = OpenOther()
+            AddOther(ui, f, "X1", 9000)
+            AddOther(ui, f, "X2", 12000)
+            Dim rows As DataTable = Query("Select Other_part,Other_brand,Other_locationdes,Other_price From Other Order By OtherID")
+            Assert.Equal({"เครื่องดนตรี", "ยามาฮ่า", "สาขาหนึ่ง", "10000"}, rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Assert.Equal(13000D, rows.Rows(1)("Other_price"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OtherGoodsFoundThroughTheSeekScreenAreEdited()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_other = OpenOther()
+            AddOther(ui, f, "X1", 9000)
+            AddOther(ui, f, "X2", 12000)
+            Pick(ui, "Frm_seekother", "X2") : f.BtnSeekOtherID.PerformClick()
+            Assert.Equal("ยามาฮ่า", f.TxtOther_brand.Text)
+            f.TxtOtherdes1.Focus()
+            f.TxtOtherdes1.Text = "กีตาร์"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("กีตาร์", Query("Select Otherdes1 From Other Where OtherID='X2'").Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OtherGoodsFoundByTheirIdOnLeaveArePrintedThenDeleted()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_other = OpenOther()
+            AddOther(ui, f, "X1", 9000)
+            AddOther(ui, f, "X2", 12000)
+            f.TxtOtherID.Text = "X1"
+            Tab(f.TxtOtherID, f.TxtOtherdes1)
+            Assert.Equal("เครื่องดนตรี", f.TxtOther_part.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.EndsWith("Rep_Other.mrt", Stimulsoft.Report.StiReport.LastReport.ReportFile)
+            Assert.Equal("X1", Stimulsoft.Report.StiReport.LastReport.Tables("Other").Rows(0)("OtherID"))
+            f.ToolStripDel.PerformClick()
+            Assert.Equal({"X2"}, Query("Select OtherID From Other").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
         End Using
     End Sub
 End Class
