@@ -33,9 +33,10 @@ Public Class StockTests
     Private Sub CodeTables()
         Exec("Insert Into Car_brand Values ('B1','TOYOTA')", "Insert Into Car_part Values ('P1','เก๋ง')",
              "Insert Into Locationcode Values ('L1','สาขาหนึ่ง')", "Insert Into Accessorycode Values ('A1','ยางอะไหล่','1')",
-             "Insert Into Arhistory (IDCard,Artitle,Arname) Values ('3100','นาย','สมชาย')",
+             "Insert Into Arhistory (IDCard,Artitle,Arname,Araddr1,Araddr2,Artel) Values ('3100','นาย','สมชาย','1 ถนนหนึ่ง','กรุงเทพ','02')",
              "Insert Into Electronic_brand Values ('E1','SONY')", "Insert Into Electronic_part Values ('T1','ทีวี')",
-             "Insert Into Other_brand Values ('O1','ยามาฮ่า')", "Insert Into Other_part Values ('Q1','เครื่องดนตรี')")
+             "Insert Into Other_brand Values ('O1','ยามาฮ่า')", "Insert Into Other_part Values ('Q1','เครื่องดนตรี')",
+             "Insert Into Property_part Values ('D1','ที่ดิน')", "Insert Into Landzone Values ('Z1','เขตหนึ่ง')")
     End Sub
 
     Private Function OpenCar() As Frm_car
@@ -270,6 +271,71 @@ Public Class StockTests
             Assert.Equal("X1", Stimulsoft.Report.StiReport.LastReport.Tables("Other").Rows(0)("OtherID"))
             f.ToolStripDel.PerformClick()
             Assert.Equal({"X2"}, Query("Select OtherID From Other").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+        End Using
+    End Sub
+
+    Private Function OpenProperty() As Frm_property
+        Main.mnuProperty.PerformClick()
+        Return CType(Opened("Frm_property"), Frm_property)
+    End Function
+
+    Private Sub AddProperty(ByVal ui As UiDriver, ByVal f As Frm_property, ByVal id As String, ByVal cost As Decimal)
+        f.TxtPropertyID.Text = id
+        Pick(ui, "Frm_seekpropertypart") : f.BtnSeekProperty_code.PerformClick()
+        Pick(ui, "Frm_seeklandzone") : f.BtnSeekLandzone.PerformClick()
+        Pick(ui, "Frm_seekarhistory") : f.BtnSeekOwncode.PerformClick()
+        f.TxtProperty_cost.Value = cost
+        f.TxtProperty_price.Value = cost + 1000
+        f.ToolStripSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesAreAddedWithPickedCodes()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_property = OpenProperty()
+            AddProperty(ui, f, "D-1", 900000)
+            AddProperty(ui, f, "D-2", 1200000)
+            Dim rows As DataTable = Query("Select Property_part,Landdes,Ownname,Owntel,Property_price From Property Order By PropertyID")
+            Assert.Equal({"ที่ดิน", "เขตหนึ่ง", "สมชาย", "02", "901000"}, rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Assert.Equal(1201000D, rows.Rows(1)("Property_price"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APropertyFoundThroughItsSeekScreenIsEdited()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_property = OpenProperty()
+            AddProperty(ui, f, "D-1", 900000)
+            AddProperty(ui, f, "D-2", 1200000)
+            Pick(ui, "Frm_seekproperty", "D-2") : f.BtnSeekProperty.PerformClick()
+            Assert.Equal("เขตหนึ่ง", f.TxtLanddes.Text)
+            f.TxtLanddes1.Focus()
+            f.TxtLanddes1.Text = "โฉนด 123"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("โฉนด 123", Query("Select Landdes1 From Property Where PropertyID='D-2'").Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APropertyFoundByItsIdOnLeaveIsPrintedThenDeleted()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_property = OpenProperty()
+            AddProperty(ui, f, "D-1", 900000)
+            AddProperty(ui, f, "D-2", 1200000)
+            f.TxtPropertyID.Text = "D-1"
+            Tab(f.TxtPropertyID, f.TxtLanddes1)
+            Assert.Equal("ที่ดิน", f.TxtProperty_part.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.EndsWith("Rep_Property.mrt", Stimulsoft.Report.StiReport.LastReport.ReportFile)
+            Assert.Equal("D-1", Stimulsoft.Report.StiReport.LastReport.Tables("Property").Rows(0)("PropertyID"))
+            f.ToolStripDel.PerformClick()
+            Assert.Equal({"D-2"}, Query("Select PropertyID From Property").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
         End Using
     End Sub
 End Class
