@@ -19,10 +19,14 @@ Public Class StockTests
         ui.OnForm(name, Sub(f)
                             f.Controls.Find("TxtSeek", True)(0).Text = seek
                             CType(f.Controls.Find("BtnSeek", True)(0), Button).PerformClick()
-                            Dim view = f.GetType().GetProperty("GridView", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).GetValue(f)
-                            view.PerformDoubleClick()
+                            Member(f, "GridView").PerformDoubleClick()
                         End Sub)
     End Sub
+
+    ' A window's control by name (the controls are Friend).
+    Private Function Member(ByVal window As Form, ByVal name As String) As Object
+        Return window.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window)
+    End Function
 
     ' Moves the focus from one box to the next, as Tab does (the first box's Leave runs).
     Private Sub Tab(ByVal from As Control, ByVal [to] As Control)
@@ -130,17 +134,6 @@ Public Class StockTests
             Dim report = Stimulsoft.Report.StiReport.LastReport
             Assert.EndsWith("Rep_car.mrt", report.ReportFile)
             Assert.Equal("M1", report.Tables("Car").Rows(0)("Car_machineno"))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ACarWithoutAMachineNumberIsRefused()
-        NewDatabase()
-        Using ui As New UiDriver
-            Dim f As Frm_car = OpenCar()
-            f.ToolStripSave.PerformClick()
-            Assert.Equal({"ไม่มีการป้อนเลขเครื่องยนต์โปรดตรวจสอบ ! "}, ui.Messages.ToArray())
-            Assert.Empty(Query("Select * From Car").Rows)
         End Using
     End Sub
 
@@ -336,6 +329,88 @@ Public Class StockTests
             Assert.Equal("D-1", Stimulsoft.Report.StiReport.LastReport.Tables("Property").Rows(0)("PropertyID"))
             f.ToolStripDel.PerformClick()
             Assert.Equal({"D-2"}, Query("Select PropertyID From Property").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+        End Using
+    End Sub
+
+
+    <Theory>
+    <InlineData("mnuCar", "Frm_car", "Car", "ไม่มีการป้อนเลขเครื่องยนต์โปรดตรวจสอบ ! ")>
+    <InlineData("mnuElectronic", "Frm_electronic", "Electronic", "ไม่มีการป้อนหมายเลขเครื่อง โปรดตรวจสอบ ! ")>
+    <InlineData("mnuOther", "Frm_other", "Other", "ไม่มีการรหัสหลักทรัพย์ โปรดตรวจสอบ ! ")>
+    <InlineData("mnuProperty", "Frm_property", "Property", "ไม่มีการป้อนเลขที่หลักทรัพย์ โปรดตรวจสอบ ! ")>
+    Public Sub ASaveWithTheKeyEmptyIsRefused(ByVal menu As String, ByVal screen As String, ByVal table As String, ByVal warning As String)
+        NewDatabase()
+        Using ui As New UiDriver
+            Member(Main, menu).PerformClick()
+            Dim f As Form = Opened(screen)
+            Member(f, "ToolStripSave").PerformClick()
+            Assert.Equal({warning}, ui.Messages.ToArray())
+            Assert.Empty(Query("Select * From " & table).Rows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccessoryCodesTypedInTheGridAreLookedUpAndUnknownOnesDropped()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            f.TxtCar_machineno.Text = "M1"
+            Dim view = f.GridViewCaraccs
+            view.FocusedRowHandle = 0
+            view.SetFocusedRowCellValue(view.Columns("Accscode"), "A1")
+            view.FocusedRowHandle = 1
+            view.SetFocusedRowCellValue(view.Columns("Accscode"), "ZZ")
+            Assert.Equal({"ยางอะไหล่", ""}, {view.GetRowCellValue(0, "Accsdes"), view.GetRowCellValue(1, "Accscode")})
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"A1"}, Query("Select Accscode From Caraccs").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FunctionKeysOnTheCarScreenSaveAndClear()
+        NewDatabase()
+        CodeTables()
+        Using ui As New UiDriver
+            Dim f As Frm_car = OpenCar()
+            Dim press As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+            f.TxtCar_machineno.Text = "M1"
+            press.Invoke(f, {New KeyEventArgs(Keys.F2)})
+            Assert.Equal(1, Query("Select * From Car").Rows.Count)
+            f.TxtCar_machineno.Text = "M2"
+            press.Invoke(f, {New KeyEventArgs(Keys.F4)})
+            Assert.Equal("", f.TxtCar_machineno.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheCarSeekScreenListsCarsStillInStockUnlessCutOnesAreAskedFor()
+        NewDatabase()
+        Exec("Insert Into Car (Car_machineno,Car_stock) Values ('M1','N')", "Insert Into Car (Car_machineno,Car_stock) Values ('M2','Y')")
+        Using ui As New UiDriver
+            Dim seek As New Frm_seekcar
+            seek.Show()
+            seek.BtnSeek.PerformClick()
+            Assert.Equal("M1", seek.GridView.GetRowCellValue(0, "Car_machineno"))
+            Assert.Equal(1, seek.GridView.RowCount)
+            seek.ComboCar_stock.SelectedIndex = 1
+            Assert.Equal("M2", seek.GridView.GetRowCellValue(0, "Car_machineno"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheStockTypeOfOtherGoodsSetsItsStockFields()
+        NewDatabase()
+        Using ui As New UiDriver
+            Dim f As Frm_other = OpenOther()
+            f.TxtOther_SN.Text = "SN9"
+            f.ComboOther_stock.SelectedIndex = 0
+            f.ComboStocktype.SelectedIndex = 0
+            Tab(f.ComboStocktype, f.TxtOtherID)
+            Assert.Equal({"", "N = ยังไม่ตัด"}, {f.TxtOther_SN.Text, f.ComboOther_stock.Text})
+            f.ComboStocktype.SelectedIndex = 1
+            Tab(f.ComboStocktype, f.TxtOtherID)
+            Assert.Equal(1D, f.TxtStockremain.Value)
         End Using
     End Sub
 End Class
