@@ -413,4 +413,21 @@ Public Class StockTests
             Assert.Equal(1D, f.TxtStockremain.Value)
         End Using
     End Sub
+
+
+    <Theory>
+    <InlineData("mnuCar", "Frm_car")>
+    <InlineData("mnuElectronic", "Frm_electronic")>
+    <InlineData("mnuOther", "Frm_other")>
+    <InlineData("mnuProperty", "Frm_property")>
+    Public Sub TheUsersRightsSetTheToolbarWhenTheScreenOpens(ByVal menu As String, ByVal screen As String)
+        NewDatabase()
+        Exec("Insert Into Permission Values ('001','" & screen & "','',1,0,1,0,0,1)")
+        Using ui As New UiDriver
+            Member(Main, menu).PerformClick()
+            Dim f As Form = Opened(screen)
+            Dim enabled = {"ToolStripSave", "ToolStripDel", "ToolStripPrint", "ToolStripDesign"}.Select(Function(b) Member(f, b).Enabled).ToArray()
+            Assert.Equal({True, False, False, True}, enabled)
+        End Using
+    End Sub
 End Class
