@@ -368,7 +368,7 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub FunctionKeysOnTheCarScreenSaveAndClear()
+    Public Sub FunctionKeysOnTheCarScreenAndItsGridSaveAndClear()
         NewDatabase()
         CodeTables()
         Using ui As New UiDriver
@@ -376,8 +376,10 @@ Public Class StockTests
             Dim press As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
             f.TxtCar_machineno.Text = "M1"
             press.Invoke(f, {New KeyEventArgs(Keys.F2)})
-            Assert.Equal(1, Query("Select * From Car").Rows.Count)
             f.TxtCar_machineno.Text = "M2"
+            f.GridViewCaraccs.PerformKeyDown(Keys.F2) ' the accessories grid has the keys too
+            Assert.Equal(2, Query("Select * From Car").Rows.Count)
+            f.TxtCar_machineno.Text = "M3"
             press.Invoke(f, {New KeyEventArgs(Keys.F4)})
             Assert.Equal("", f.TxtCar_machineno.Text)
         End Using
