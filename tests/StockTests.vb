@@ -122,7 +122,7 @@ Public Class StockTests
     End Sub
 
     <Fact>
-    Public Sub ACarIsPrinted()
+    Public Sub ACarAndItsAccessoriesArePrinted()
         NewDatabase()
         CodeTables()
         Using ui As New UiDriver
@@ -134,6 +134,10 @@ Public Class StockTests
             Dim report = Stimulsoft.Report.StiReport.LastReport
             Assert.EndsWith("Rep_car.mrt", report.ReportFile)
             Assert.Equal("M1", report.Tables("Car").Rows(0)("Car_machineno"))
+            f.TabControl1.SelectedTab = f.TabPage3 ' the accessories tab prints its own report
+            f.ToolStripPrint.PerformClick()
+            report = Stimulsoft.Report.StiReport.LastReport
+            Assert.Equal({"ยางอะไหล่", "TOYOTA"}, {report.Tables("Caraccs").Rows(0)("Accsdes"), report.Variables("ShowCar_brand")})
         End Using
     End Sub
 
