@@ -30,7 +30,7 @@ Public Class ReportTests
             "INSERT INTO CarOwn VALUES ('M1','1001','นาย สมชาย ใจดี','นาย','มานะ เจ้าของ','a1','a2','t','3001','01/01/2030','นาง','มานี ผู้ฝาก','a1','a2','t','3002','01/01/2030')",
             "INSERT INTO Electronic VALUES ('E1','EP','ทีวี','EB','โซนี่','X1','ดำ','32 นิ้ว','1','','','',10000,15000,'N','L1','โกดัง','')",
             "INSERT INTO Electronic VALUES ('E2','EP','ทีวี','EB','โซนี่','X1','ดำ','32 นิ้ว','1','','','',12000,15000,'N','L1','โกดัง','')",
-            "INSERT INTO Property_part VALUES ('PP','ที่ดิน')",
+            "INSERT INTO Property_part VALUES ('PP','ที่ดิน')", "INSERT INTO Other_part VALUES ('OP','เครื่องจักร')",
             "INSERT INTO Property VALUES ('P1','PP','ที่ดิน','โฉนด 1','d2','d3','d4','d5','LZ','บางนา','','นาย','เจ้าของ','a1','a2','t','','','',1000000,1500000,'N','')",
             "INSERT INTO Other VALUES ('O1','OP','เครื่องจักร','OB','ฮอนด้า','d1','d2','d3','d4','d5','1','','','',5000,8000,'เครื่อง','1',4,'','N','L1','โกดัง','')",
             "INSERT INTO Arhistory VALUES ('1001','1','บัตรประชาชน','2030-01-01 00:00:00','นาย','สมชาย ใจดี','ชาย','1980-03-05 00:00:00',46,'1','','',0,'ค้าขาย',30000,'1 ถนนหนึ่ง','กรุงเทพ','02','','','1 ถนนหนึ่ง','กรุงเทพฯ','','','','','1','1','','','')",
@@ -92,6 +92,33 @@ Public Class ReportTests
             f.BtnSeekBegin.PerformClick()
             Assert.Equal({"M1|มานะ เจ้าของ"}, Rows(Click(f.ToolStripPrint), "View_carown", "Car_machineno", "Ownname"))
             Assert.Empty(ui.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElectronicPropertyAndOtherStock()
+        Seed()
+        Using ui As New UiDriver
+            Dim e = Open(Of Frm_repelectronicstock)(Main.ToolsBtnRepElectronicstock)
+            e.RadioButton6.PerformClick()
+            Dim all = Click(e.ToolStripPrint)
+            Assert.Equal({"EP|2|22000"}, Rows(all, "Electronic", "Electronic_code", "Cal_Code", "Electronic_cost"))
+            e.RadioButton5.PerformClick()
+            e.TxtCodebegin.Text = "E2" : e.TxtCodeend.Text = "E9"
+            Assert.Equal({"E2"}, Rows(Click(e.ToolStripPrint), "Electronic", "Electronic_SN"))
+            Dim p = Open(Of Frm_reppropertystock)(Main.ToolsBtnRepPropertystock)
+            Pick(ui, "Frm_seekpropertypart")
+            p.BtnSeekBegin.PerformClick()
+            p.ComboProperty_stock.SelectedIndex = 1
+            Assert.Equal({"P1|ที่ดิน"}, Rows(Click(p.ToolStripPrint), "Property", "PropertyID", "Property_part"))
+            Dim o = Open(Of Frm_repotherstock)(Main.ToolsBtnRepOtherstock)
+            o.TxtCodebegin.Text = "OP"
+            o.ComboOther_stock.SelectedIndex = 1
+            Dim oo = Click(o.ToolStripPrint)
+            Assert.Equal({"O1|4"}, Rows(oo, "Other", "OtherID", "Stockremain"))
+            o.ComboStocktype.SelectedIndex = 1
+            Assert.Null(Click(o.ToolStripPrint))
+            Assert.Equal({NoData}, ui.Messages.ToArray())
         End Using
     End Sub
 
