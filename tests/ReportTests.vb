@@ -21,6 +21,7 @@ Public Class ReportTests
     Private Shared Sub Seed()
         NewDatabase()
         myCompanyName = "บริษัท ตัวอย่าง จำกัด"
+        myDayadj = 15
         For Each s As String In {
             "INSERT INTO Car_part VALUES ('C1','รถเก๋ง')", "INSERT INTO Car_brand VALUES ('B1','โตโยต้า')",
             "INSERT INTO Locationcode VALUES ('L1','โกดัง')", "INSERT INTO Zonecode VALUES ('Z1','เขต 1')",
@@ -122,6 +123,191 @@ Public Class ReportTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub HirePurchaseCardsByContractDateAndByLastDueDate()
+        Seed()
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_reparcard)(Main.ToolsBtnRepArcard)
+            Range(f, #12/1/2026#, #12/31/2026#)
+            Dim byDays = Click(f.ToolStripPrint)
+            Assert.EndsWith("Rep_arcardbydays.mrt", byDays.ReportFile)
+            Assert.Equal({"HP-001|สมชาย ใจดี"}, Rows(byDays, "Arcardhead", "Contractno", "Arname"))
+            Assert.Equal("บริษัท ตัวอย่าง จำกัด", byDays("Companyname"))
+            Range(f, #1/1/2027#, #1/31/2027#)
+            Assert.Null(Click(f.ToolStripPrint))
+            Assert.Equal({NoData}, ui.Messages.ToArray())
+            f.RadioButton6.PerformClick()
+            Range(f, #2/1/2027#, #2/28/2027#)
+            ' The card's last instalment falls due in February; the last paid one is the first.
+            Assert.Equal({"HP-001|2027-02-05|1|290000"}, Rows(Click(f.ToolStripPrint), "View_arcard", "Contractnos", "Datelines", "Item", "Loan_remains"))
+            Assert.Equal("Designer - Rep_arcardbydateline.mrt", Click(f.ToolStripDesign).Window.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DueInstalmentsCarryFinesServiceAndDeposit()
+        Seed()
+        Exec("UPDATE Fineformula SET Finetype1 = 2")
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_reparcardremain)(Main.ToolsBtnRepArcardremain)
+            Range(f, #1/1/2027#, #2/15/2027#)
+            ' Two instalments are due by 15 Feb; only the January one is more than 15 days late: 2% of 12305.
+            Dim due = Click(f.ToolStripPrint)
+            Assert.Equal({"HP-001|2|24610|246.1|100|1000"}, Rows(due, "View_arcard", "Contractnos", "Itemremain", "Paymoneys", "Adjmoney", "Servicemoney", "Depositmoney"))
+            f.RadioButton2.PerformClick()
+            Pick(ui, "Frm_seekpersoncode")
+            f.BtnSeek.PerformClick()
+            Range(f, #1/1/2027#, #1/31/2027#)
+            Assert.Equal({"HP-001|1"}, Rows(Click(f.ToolStripPrint), "View_arcard", "Contractnos", "Itemremain"))
+            f.RadioButton4.PerformClick()
+            Range(f, #12/31/2026#, #12/31/2026#)
+            Assert.Null(Click(f.ToolStripPrint))
+            Assert.Equal({NoData}, ui.Messages.ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BuyersByCodeRangeAndBirthMonth()
+        Seed()
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_reparhistory)(Main.ToolsBtnRepArcardhistory)
+            Pick(ui, "Frm_seekarhistory", 1)
+            f.BtnSeekEnd.PerformClick()
+            f.TxtCodebegin.Text = "1001"
+            Assert.Equal({"1001", "1002"}, Rows(Click(f.ToolStripPrint), "Arhistory", "IDCard"))
+            f.RadioButton4.PerformClick()
+            f.ComboBirthday.SelectedIndex = 7
+            Assert.Equal({"1002"}, Rows(Click(f.ToolStripPrint), "Arhistory", "IDCard"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptsByDayContractPayTypeAndCancelled()
+        Seed()
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_repbill)(Main.ToolsBtnRepBill)
+            Range(f, #12/1/2026#, #12/31/2026#)
+            Dim byDay = Click(f.ToolStripPrint)
+            Assert.EndsWith("Rep_billbyday.mrt", byDay.ReportFile)
+            Assert.Equal({"RF-001|12305"}, Rows(byDay, "Billhead", "RefNo", "Totalall"))
+            f.RadioButton2.PerformClick()
+            Pick(ui, "Frm_seekarcard")
+            f.BtnSeek1.PerformClick()
+            Dim byContract = Click(f.ToolStripPrint)
+            Assert.Equal({"RF-001"}, Rows(byContract, "Billhead", "RefNo"))
+            Assert.EndsWith("เลขสัญญา : HP-001  : นาย สมชาย ใจดี", CStr(byContract("ShowCondition")))
+            f.RadioButton3.PerformClick()
+            f.ComboPaytype.SelectedIndex = 1
+            Assert.Null(Click(f.ToolStripPrint))
+            f.ComboPaytype.SelectedIndex = 0
+            Assert.Equal({"RF-001|01|10000"}, Rows(Click(f.ToolStripPrint), "View_bill", "RefNo", "Paytype", "Loan_paymoney"))
+            f.RadioButton4.PerformClick()
+            Assert.Equal({"RF-002"}, Rows(Click(f.ToolStripPrint), "Billhead", "RefNo"))
+            Assert.Equal(2, Click(f.ToolStripDesign).Tables("Billhead").Rows.Count)
+            Range(f, #1/1/2027#, #1/31/2027#)
+            Assert.Null(Click(f.ToolStripPrint))
+            Assert.Equal({NoData, NoData}, ui.Messages.ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TaxInvoicesByDayAndByPayType()
+        Seed()
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_repbilltax)(Main.ToolsBtnRepBilltax)
+            Range(f, #12/1/2026#, #12/31/2026#)
+            Assert.Equal({"IV-001|805"}, Rows(Click(f.ToolStripPrint), "Billtaxhead", "Docno", "Totaltax"))
+            f.RadioButton4.PerformClick()
+            Assert.Equal({"IV-001|01"}, Rows(Click(f.ToolStripPrint), "View_billtax", "Docno", "Paytype"))
+            f.RadioButton8.PerformClick()
+            Assert.Null(Click(f.ToolStripPrint))
+            Assert.Equal({NoData}, ui.Messages.ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DepositsServiceChargesAndAppointmentsByDay()
+        Seed()
+        Using ui As New UiDriver
+            Dim d = Open(Of Frm_repdeposit)(Main.ToolsBtnRepDeposit)
+            Range(d, #12/1/2026#, #12/31/2026#)
+            Assert.Equal({"HP-001|1000"}, Rows(Click(d.ToolStripPrint), "View_deposit", "Contractno", "Deposit"))
+            Dim s = Open(Of Frm_repservice)(Main.ToolsBtnRepService)
+            Range(s, #12/1/2026#, #12/31/2026#)
+            Assert.Equal({"SV-001|S1|100"}, Rows(Click(s.ToolStripPrint), "View_service", "Docno", "Servicecode", "Total"))
+            s.RadioButton3.PerformClick()
+            s.ComboStatus.SelectedIndex = 1
+            Assert.Equal({"SV-001"}, Rows(Click(s.ToolStripPrint), "View_service", "Docno"))
+            Dim a = Open(Of Frm_repappoint)(Main.ToolsBtnRepAppoint)
+            Range(a, #12/1/2026#, #12/31/2026#)
+            Assert.Equal({"AP-001|A1"}, Rows(Click(a.ToolStripPrint), "Appoint", "Docno", "Appointcode"))
+            Assert.Empty(ui.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnalysisByYearAndByReceipts()
+        Seed()
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_reparcardanalysis)(Main.ToolsBtnRepAnalysis)
+            f.TxtYear.Text = "2026"
+            Dim year = Rows(Click(f.ToolStripPrint), "Arcardhead", "Months", "Loans")
+            Assert.Equal(12, year.Length)
+            Assert.Equal("ธันวาคม|300000", year(11))
+            f.RadioButton5.PerformClick()
+            Assert.Equal({"HP-001: นาย สมชาย ใจดี|10000|500"}, Rows(Click(f.ToolStripPrint), "View_arcard", "Arnames", "Loanpay", "Overpay"))
+            Assert.Empty(ui.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LoanCardsByDayAndByPayments()
+        Seed()
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_reploancard)(Main.ToolsBtnRepLoanCard)
+            Range(f, #12/1/2026#, #12/31/2026#)
+            Assert.Equal({"LN-001|50000"}, Rows(Click(f.ToolStripPrint), "Loancardhead", "Contractno", "Loanmoney"))
+            f.RadioButton4.PerformClick()
+            Assert.Equal({"LN-001|5000|45000"}, Rows(Click(f.ToolStripPrint), "View_loancard", "Contractnos", "Loan_pays", "Totalremains"))
+            Range(f, #1/1/2027#, #1/31/2027#)
+            Assert.Null(Click(f.ToolStripPrint))
+            Assert.Equal({NoData}, ui.Messages.ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContractAndWarningLetterForAChosenCard()
+        Seed()
+        Using ui As New UiDriver
+            Dim c = Open(Of Frm_printcontract)(Main.ToolsBtnPrintcontract)
+            Pick(ui, "Frm_seekarcard")
+            c.BtnSeekCon.PerformClick()
+            Dim contract = Click(c.ToolStripPrint1)
+            Assert.EndsWith("Rep_contract1.mrt", contract.ReportFile)
+            Assert.Equal({"HP-001", "สมชาย ใจดี", "สมศรี ค้ำดี", "หมายเลขเครื่องยนต์ M1  หมายเลขทะเบียนรถ กข 1  จังหวัด กรุงเทพ", "สามแสนหกหมื่นเก้าพันหนึ่งร้อยห้าสิบบาทถ้วน"},
+                         {"mContractno", "mArname", "mArname2", "mdes2", "Thaibaht1"}.Select(Function(v) CStr(contract(v))).ToArray())
+            Assert.EndsWith("Rep_contract3.mrt", Click(c.ToolStripPrint3).ReportFile)
+            Assert.Equal({"Frm_printcontract|HP-001|P", "Frm_printcontract|HP-001|P"}, Query("Select Systemevent, Refdoc, Eventdata From Programlog").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+            ui.OnForm("Frm_printdesigncontract", Sub(d)
+                                                     CType(d, Frm_printdesigncontract).RadioButton2.Checked = True
+                                                     CType(d, Frm_printdesigncontract).BtnDesign.PerformClick()
+                                                     d.Close()
+                                                 End Sub)
+            c.ToolStripDesign.PerformClick()
+            Assert.Equal("Designer - Rep_contract2.mrt", StiReport.LastReport.Window.Text)
+            Dim w = Open(Of Frm_printwaring)(Main.ToolsBtnPrintwaring)
+            Pick(ui, "Frm_seekarcard")
+            w.BtnSeek.PerformClick()
+            w.TxtToday.DateTime = #3/1/2027#
+            w.BtnCalmoney.PerformClick()
+            Dim letter = Click(w.ToolStripPrint)
+            Assert.EndsWith("Rep_warning.mrt", letter.ReportFile)
+            Assert.Equal({"HP-001", "รถเก๋ง", "2.00", "24,610.00", "สองหมื่นสี่พันหกร้อยสิบบาทถ้วน"},
+                         {"mContractno", "mDes", "mPaymentend", "mTatalend", "Thaibaht1"}.Select(Function(v) CStr(letter(v))).ToArray())
+            Assert.Empty(ui.Messages)
+        End Using
+    End Sub
+
     ' Opens a screen from its main-window item.
     Private Shared Function Open(Of T As Form)(ByVal item As Object) As T
         item.PerformClick()
@@ -138,9 +324,9 @@ Public Class ReportTests
         Return rep
     End Function
 
-    ' The rows of the report's table as text, one "a|b" line a row for the given columns.
+    ' The rows of the report's table as text, one "a|b" line a row for the given columns (dates as yyyy-MM-dd).
     Private Shared Function Rows(ByVal rep As StiReport, ByVal table As String, ByVal ParamArray cols() As String) As String()
-        Return rep.Tables(table).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", cols.Select(Function(c) Convert.ToString(r(c))))).ToArray()
+        Return rep.Tables(table).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", cols.Select(Function(c) If(TypeOf r(c) Is Date, Format(r(c), "yyyy-MM-dd"), Convert.ToString(r(c)))))).ToArray()
     End Function
 
     ' Answers a seek screen: search with its defaults, then double-click the row at index.
