@@ -308,6 +308,43 @@ Public Class ReportTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AContractTypedInDescribesGoodsOfEachKind()
+        Seed()
+        ' Two more cards as Frm_arcard saves them, one on electronics and one on land.
+        For Each card As String() In {({"HP-101", "1", "E1"}), ({"HP-103", "3", "P1"})}
+            Exec("INSERT INTO Arcardhead SELECT '" & card(0) & "',Days,IDCard,Artitle,Arname,Artype,Cardstatus,'" & card(1) & "','" & card(2) & "'," &
+                 "Quan,Amount,Price,Down,Loan,Interestrate,Interesttype,Paymenttype,Payment,Interestcalc,Interesting,Total,Taxtype,Taxrate,Vat,Totalall," &
+                 "Loan_pay,Interres_pay,Vat_pay,Pay,Payround,Payday,Paytype,Paytypedes,Personcode,Personname,Zonecode,Zonedes,Salecode,Saledes,Comments," &
+                 "Finetype,Firstpayday FROM Arcardhead WHERE Contractno = 'HP-001'")
+        Next
+        Using ui As New UiDriver
+            Dim c = Open(Of Frm_printcontract)(Main.ToolsBtnPrintcontract)
+            Dim described = {"HP-101", "HP-103"}.Select(Function(no)
+                                                             c.TxtContractno.Text = no
+                                                             c.TxtContractno.Focus() : c.TxtArname.Focus()
+                                                             Return c.Txtdes1.Text & "/" & c.Txtdes2.Text
+                                                         End Function).ToArray()
+            Assert.Equal({"ทีวี ยี่ห้อ โซนี่  รุ่น X1  สี ดำ  หมายเลขเครื่อง E1/32 นิ้ว", "ที่ดิน  โฉนด 1/d2  d3"}, described)
+            Assert.Empty(ui.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutPrintRightsNeitherButtonNorF5Prints()
+        Seed()
+        Exec("INSERT INTO Permission VALUES ('001','Frm_repbill','รายงานใบเสร็จรับเงิน',1,0,0,0,0,1)")
+        Using ui As New UiDriver
+            Dim f = Open(Of Frm_repbill)(Main.ToolsBtnRepBill)
+            Range(f, #12/1/2026#, #12/31/2026#)
+            Assert.False(f.ToolStripPrint.Enabled)
+            StiReport.LastReport = Nothing
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.F5)})
+            Assert.Null(StiReport.LastReport)
+            Assert.True(f.ToolStripDesign.Enabled)
+        End Using
+    End Sub
+
     ' Opens a screen from its main-window item.
     Private Shared Function Open(Of T As Form)(ByVal item As Object) As T
         item.PerformClick()
