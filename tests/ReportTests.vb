@@ -107,16 +107,18 @@ Public Class ReportTests
             e.RadioButton5.PerformClick()
             e.TxtCodebegin.Text = "E2" : e.TxtCodeend.Text = "E9"
             Assert.Equal({"E2"}, Rows(Click(e.ToolStripPrint), "Electronic", "Electronic_SN"))
+            Assert.Equal("Designer - Rep_electronicstockbySN.mrt", Click(e.ToolStripDesign).Window.Text)
             Dim p = Open(Of Frm_reppropertystock)(Main.ToolsBtnRepPropertystock)
             Pick(ui, "Frm_seekpropertypart")
             p.BtnSeekBegin.PerformClick()
             p.ComboProperty_stock.SelectedIndex = 1
             Assert.Equal({"P1|ที่ดิน"}, Rows(Click(p.ToolStripPrint), "Property", "PropertyID", "Property_part"))
+            Assert.NotNull(Click(p.ToolStripDesign))
             Dim o = Open(Of Frm_repotherstock)(Main.ToolsBtnRepOtherstock)
             o.TxtCodebegin.Text = "OP"
             o.ComboOther_stock.SelectedIndex = 1
-            Dim oo = Click(o.ToolStripPrint)
-            Assert.Equal({"O1|4"}, Rows(oo, "Other", "OtherID", "Stockremain"))
+            Assert.Equal({"O1|4"}, Rows(Click(o.ToolStripPrint), "Other", "OtherID", "Stockremain"))
+            Assert.NotNull(Click(o.ToolStripDesign))
             o.ComboStocktype.SelectedIndex = 1
             Assert.Null(Click(o.ToolStripPrint))
             Assert.Equal({NoData}, ui.Messages.ToArray())
@@ -154,6 +156,7 @@ Public Class ReportTests
             ' Two instalments are due by 15 Feb; only the January one is more than 15 days late: 2% of 12305.
             Dim due = Click(f.ToolStripPrint)
             Assert.Equal({"HP-001|2|24610|246.1|100|1000"}, Rows(due, "View_arcard", "Contractnos", "Itemremain", "Paymoneys", "Adjmoney", "Servicemoney", "Depositmoney"))
+            Assert.NotNull(Click(f.ToolStripDesign))
             f.RadioButton2.PerformClick()
             Pick(ui, "Frm_seekpersoncode")
             f.BtnSeek.PerformClick()
@@ -178,6 +181,7 @@ Public Class ReportTests
             f.RadioButton4.PerformClick()
             f.ComboBirthday.SelectedIndex = 7
             Assert.Equal({"1002"}, Rows(Click(f.ToolStripPrint), "Arhistory", "IDCard"))
+            Assert.NotNull(Click(f.ToolStripDesign))
         End Using
     End Sub
 
@@ -219,6 +223,7 @@ Public Class ReportTests
             Assert.Equal({"IV-001|805"}, Rows(Click(f.ToolStripPrint), "Billtaxhead", "Docno", "Totaltax"))
             f.RadioButton4.PerformClick()
             Assert.Equal({"IV-001|01"}, Rows(Click(f.ToolStripPrint), "View_billtax", "Docno", "Paytype"))
+            Assert.NotNull(Click(f.ToolStripDesign))
             f.RadioButton8.PerformClick()
             Assert.Null(Click(f.ToolStripPrint))
             Assert.Equal({NoData}, ui.Messages.ToArray())
@@ -232,15 +237,18 @@ Public Class ReportTests
             Dim d = Open(Of Frm_repdeposit)(Main.ToolsBtnRepDeposit)
             Range(d, #12/1/2026#, #12/31/2026#)
             Assert.Equal({"HP-001|1000"}, Rows(Click(d.ToolStripPrint), "View_deposit", "Contractno", "Deposit"))
+            Assert.NotNull(Click(d.ToolStripDesign))
             Dim s = Open(Of Frm_repservice)(Main.ToolsBtnRepService)
             Range(s, #12/1/2026#, #12/31/2026#)
             Assert.Equal({"SV-001|S1|100"}, Rows(Click(s.ToolStripPrint), "View_service", "Docno", "Servicecode", "Total"))
             s.RadioButton3.PerformClick()
             s.ComboStatus.SelectedIndex = 1
             Assert.Equal({"SV-001"}, Rows(Click(s.ToolStripPrint), "View_service", "Docno"))
+            Assert.NotNull(Click(s.ToolStripDesign))
             Dim a = Open(Of Frm_repappoint)(Main.ToolsBtnRepAppoint)
             Range(a, #12/1/2026#, #12/31/2026#)
             Assert.Equal({"AP-001|A1"}, Rows(Click(a.ToolStripPrint), "Appoint", "Docno", "Appointcode"))
+            Assert.NotNull(Click(a.ToolStripDesign))
             Assert.Empty(ui.Messages)
         End Using
     End Sub
@@ -256,6 +264,7 @@ Public Class ReportTests
             Assert.Equal("ธันวาคม|300000", year(11))
             f.RadioButton5.PerformClick()
             Assert.Equal({"HP-001: นาย สมชาย ใจดี|10000|500"}, Rows(Click(f.ToolStripPrint), "View_arcard", "Arnames", "Loanpay", "Overpay"))
+            Assert.NotNull(Click(f.ToolStripDesign))
             Assert.Empty(ui.Messages)
         End Using
     End Sub
@@ -269,6 +278,7 @@ Public Class ReportTests
             Assert.Equal({"LN-001|50000"}, Rows(Click(f.ToolStripPrint), "Loancardhead", "Contractno", "Loanmoney"))
             f.RadioButton4.PerformClick()
             Assert.Equal({"LN-001|5000|45000"}, Rows(Click(f.ToolStripPrint), "View_loancard", "Contractnos", "Loan_pays", "Totalremains"))
+            Assert.NotNull(Click(f.ToolStripDesign))
             Range(f, #1/1/2027#, #1/31/2027#)
             Assert.Null(Click(f.ToolStripPrint))
             Assert.Equal({NoData}, ui.Messages.ToArray())
@@ -304,6 +314,7 @@ Public Class ReportTests
             Assert.EndsWith("Rep_warning.mrt", letter.ReportFile)
             Assert.Equal({"HP-001", "รถเก๋ง", "2.00", "24,610.00", "สองหมื่นสี่พันหกร้อยสิบบาทถ้วน"},
                          {"mContractno", "mDes", "mPaymentend", "mTatalend", "Thaibaht1"}.Select(Function(v) CStr(letter(v))).ToArray())
+            Assert.NotNull(Click(w.ToolStripDesign))
             Assert.Empty(ui.Messages)
         End Using
     End Sub
