@@ -1,0 +1,74 @@
+Imports NorsaTor
+Imports Stimulsoft.Report
+
+' Receipts, tax invoices, deposits, services, appointments, discounts and direct mail, tried
+' from the main window on a contract put in as Frm_arcard saves one.
+Public Class MoneyTests
+    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
+        Using c As New OleDb.OleDbConnection(myStrConn)
+            c.Open()
+            Dim cmd As New OleDb.OleDbCommand(sql, c)
+            For Each v As Object In values
+                cmd.Parameters.AddWithValue("?", v)
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ' Contract C001 of customer 1111 (no tax, fine type 2 at 50 an overdue instalment): three
+    ' instalments of 1000, the first two overdue, the third not yet due.
+    Private Shared Sub NewContract()
+        NewDatabase()
+        Exec("Update Fineformula Set Finetype2=50")
+        Exec("Insert Into Arhistory (IDCard,Artitle,Arname,Araddr1,Araddr2,Artel) Values ('1111','นาย','สมชาย ใจดี','1 ถนนหนึ่ง','กรุงเทพ','0800000000')")
+        Exec("Insert Into Arcardhead (Contractno,Days,IDCard,Artitle,Arname,Artype,Cardstatus,Stgroup,Taxtype,Taxrate,Loan_pay,Interres_pay,Vat_pay,Pay,Payround,Finetype) " &
+             "Values ('C001',?,'1111','นาย','สมชาย ใจดี','Y','1','2','3',0,900,100,0,1000,1000,'2')", CheckDate(Today.AddDays(-90)))
+        For i As Integer = 1 To 3
+            Exec("Insert Into Arcarddetail (Contractno,Item,Dateline,Totalday,Paymoney,RefNo,Refdoctax,Loan_remain,Interres_remain,Tax_remain,All_remain,Status) " &
+                 "Values ('C001',?,?,0,1000,'','',0,0,0,0,'N')", i, CheckDate(Today.AddDays(30 * i - 75)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptTakesTheDueInstalmentsWithFineInTwoPayTypes()
+        NewContract()
+        Using ui As New UiDriver
+            Main.ToolsBtnBill.PerformClick()
+            Dim f As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนเลขที่สัญญา โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtContractno.Text = "C001"
+            f.TxtContractno.Focus() : f.TxtComments.Focus()
+            Assert.Equal("สมชาย ใจดี", f.TxtArname.Text)
+            f.BtnCalmoney.PerformClick()
+            Assert.Equal(2100D, f.TxtRealpay.Value)
+            Dim pay = f.GridViewPay
+            pay.MoveFirst()
+            pay.SetFocusedRowCellValue(pay.Columns("Paybymoney"), 1100D)
+            pay.MoveNext()
+            pay.SetFocusedRowCellValue(pay.Columns("Payby"), "3 = เช็ค")
+            pay.SetFocusedRowCellValue(pay.Columns("Paybymoney"), 1000D)
+            f.BtnAutorun.PerformClick()
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("", f.TxtRefNo.Text)
+            Assert.Equal({"RF00001", "RC00001", "2100"}, Query("Select RefNo,Docno,Realpay From Billhead").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Assert.Equal({"1:1100", "3:1000"}, Query("Select Payby,Paybymoney From Billpay Order By Itempay").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToArray())
+            Assert.Equal({"Y", "Y", "N"}, Query("Select Status From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            ui.OnForm("Frm_seekbill", Sub(s)
+                                          Dim seek As Frm_seekbill = CType(s, Frm_seekbill)
+                                          seek.RadioButton3.Checked = True
+                                          seek.TxtSeek.Text = "C001"
+                                          seek.BtnSeek.PerformClick()
+                                          seek.GridView.PerformDoubleClick()
+                                      End Sub)
+            f.BtnSeekDoc.PerformClick()
+            Assert.Equal("RF00001", f.TxtRefNo.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(2, StiReport.LastReport.Tables("View_bill").Rows.Count)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal("2", Query("Select Billstatus From Billhead").Rows(0)(0))
+            Assert.Equal({"N", "N", "N"}, Query("Select Status From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Console.WriteLine(String.Join(" | ", ui.Messages))
+        End Using
+    End Sub
+End Class
