@@ -68,6 +68,45 @@ Public Class MoneyTests
             f.ToolStripDel.PerformClick()
             Assert.Equal("2", Query("Select Billstatus From Billhead").Rows(0)(0))
             Assert.Equal({"N", "N", "N"}, Query("Select Status From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        End Using
+    End Sub
+    <Fact>
+    Public Sub TaxInvoiceIsIssuedFoundEditedCancelledAndPrinted()
+        NewContract()
+        Using ui As New UiDriver
+            Main.BtnQ4.PerformClick()
+            Dim f As Frm_billtax = CType(Opened("Frm_billtax"), Frm_billtax)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนเลขที่สัญญา โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtContractno.Text = "C001"
+            f.TxtContractno.Focus() : f.TxtComments.Focus()
+            f.BtnCalmoney.PerformClick()
+            f.BtnAutorun.PerformClick()
+            Assert.Equal(2100D, f.TxtTotalall.Value)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"IV00001", "2100", "1"}, Query("Select Docno,Totalall,Billstatus From Billtaxhead").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Assert.Equal({"IV00001", "IV00001", ""}, Query("Select Refdoctax From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Dim find As Action(Of Form) = Sub(s)
+                                              Dim seek As Frm_seekbilltax = CType(s, Frm_seekbilltax)
+                                              seek.RadioButton3.Checked = True
+                                              seek.TxtSeek.Text = "C001"
+                                              seek.BtnSeek.PerformClick()
+                                              seek.GridView.PerformDoubleClick()
+                                          End Sub
+            ui.OnForm("Frm_seekbilltax", find)
+            f.BtnSeekDoc.PerformClick()
+            Assert.Equal("สมชาย ใจดี", f.TxtArname.Text)
+            f.TxtComments.Text = "แก้ไขแล้ว"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("แก้ไขแล้ว", Query("Select Comments From Billtaxhead").Rows(0)(0))
+            Assert.Equal(2, CInt(Query("Select Count(*) From Billtaxdetail").Rows(0)(0)))
+            ui.OnForm("Frm_seekbilltax", find)
+            f.BtnSeekDoc.PerformClick()
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(2, StiReport.LastReport.Tables("View_billtax").Rows.Count)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal("2", Query("Select Billstatus From Billtaxhead").Rows(0)(0))
+            Assert.Equal({"", "", ""}, Query("Select Refdoctax From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
