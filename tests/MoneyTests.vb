@@ -107,6 +107,52 @@ Public Class MoneyTests
             f.ToolStripDel.PerformClick()
             Assert.Equal("2", Query("Select Billstatus From Billtaxhead").Rows(0)(0))
             Assert.Equal({"", "", ""}, Query("Select Refdoctax From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        End Using
+    End Sub
+    <Fact>
+    Public Sub DepositsAreCutByAReceiptFoundPrintedAndDeleted()
+        NewContract()
+        Using ui As New UiDriver
+            Main.ToolsBtnDeposit.PerformClick()
+            Dim f As Frm_deposit = CType(Opened("Frm_deposit"), Frm_deposit)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนเลขที่สัญญา โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtContractno.Text = "C001"
+            f.TxtContractno.Focus() : f.TxtPayround.Focus()
+            Dim grid = f.GridViewDetail
+            grid.MoveFirst()
+            grid.SetFocusedRowCellValue(grid.Columns("Deposit"), 2000D)
+            grid.MoveNext()
+            grid.SetFocusedRowCellValue(grid.Columns("Deposit"), 1000D)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"1:2000:2000", "2:1000:1000"}, Query("Select Item,Deposit,Depositremain From Depositdetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).ToArray())
+
+            Main.BtnQ3.PerformClick()
+            Dim bill As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
+            bill.TxtContractno.Text = "C001"
+            bill.TxtContractno.Focus() : bill.TxtComments.Focus()
+            bill.BtnCalmoney.PerformClick()
+            Assert.Equal(2100D, bill.TxtDepositmoney.Value) ' no more than the receipt's total
+            Assert.Equal(0D, bill.TxtRealpay.Value)
+            bill.BtnAutorun.PerformClick()
+            bill.ToolStripSave.PerformClick()
+            Assert.Equal({"1:2000:0:Y", "2:100:900:N"}, Query("Select Item,Cutdeposit,Depositremain,Status From Depositdetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2) & ":" & r(3)).ToArray())
+            bill.Close()
+
+            ui.OnForm("Frm_seekarcard", Sub(s)
+                                            Dim seek As Frm_seekarcard = CType(s, Frm_seekarcard)
+                                            seek.RadioButton2.Checked = True
+                                            seek.TxtSeek.Text = "C001"
+                                            seek.BtnSeek.PerformClick()
+                                            seek.GridView.PerformDoubleClick()
+                                        End Sub)
+            f.BtnSeekCard.PerformClick()
+            Assert.Equal("สมชาย ใจดี", f.TxtArname.Text)
+            Assert.Equal("RF00001", f.GridViewRef.GetRowCellValue(0, "RefNo"))
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(1, StiReport.LastReport.Tables("Depositdetail").Rows.Count) ' ChkPrint: the open deposits only
+            f.ToolStripDel.PerformClick()
+            Assert.Equal(0, Query("Select * From Depositdetail").Rows.Count + Query("Select * From Depositref").Rows.Count)
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
