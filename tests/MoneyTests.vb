@@ -153,6 +153,40 @@ Public Class MoneyTests
             Assert.Equal(1, StiReport.LastReport.Tables("Depositdetail").Rows.Count) ' ChkPrint: the open deposits only
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Depositdetail").Rows.Count + Query("Select * From Depositref").Rows.Count)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub ServiceJobIsSavedFoundPrintedAndDeleted()
+        NewContract()
+        Exec("Insert Into Servicecode Values ('S01','ค่าติดตามหนี้',200)")
+        Using ui As New UiDriver
+            Main.ToolsBtnService.PerformClick()
+            Dim f As Frm_service = CType(Opened("Frm_service"), Frm_service)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนเลขที่การออกเอกสาร โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtContractno.Text = "C001"
+            f.TxtContractno.Focus() : f.TxtDocno.Focus()
+            Assert.Equal("สมชาย ใจดี", f.TxtArname.Text)
+            Dim grid = f.GridViewDetail
+            grid.MoveFirst()
+            grid.SetFocusedRowCellValue(grid.Columns("Servicecode"), "S01")
+            grid.SetFocusedRowCellValue(grid.Columns("Quan"), 2D)
+            f.BtnAutorun.PerformClick()
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"SV00001", "S01", "ค่าติดตามหนี้", "400", "N"}, Query("Select Docno,Servicecode,Servicedes,Total,Status From View_service").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            ui.OnForm("Frm_seekservice", Sub(s)
+                                             Dim seek As Frm_seekservice = CType(s, Frm_seekservice)
+                                             seek.RadioButton2.Checked = True
+                                             seek.TxtSeek.Text = "C001"
+                                             seek.BtnSeek.PerformClick()
+                                             seek.GridView.PerformDoubleClick()
+                                         End Sub)
+            f.BtnSeekDoc.PerformClick()
+            Assert.Equal("SV00001", f.TxtDocno.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(1, StiReport.LastReport.Tables("View_service").Rows.Count)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal(0, Query("Select * From Servicehead").Rows.Count + Query("Select * From Servicedetail").Rows.Count)
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
