@@ -187,6 +187,46 @@ Public Class MoneyTests
             Assert.Equal(1, StiReport.LastReport.Tables("View_service").Rows.Count)
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Servicehead").Rows.Count + Query("Select * From Servicedetail").Rows.Count)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub AppointmentIsBookedFoundByDateEditedPrintedAndDeleted()
+        NewContract()
+        Exec("Insert Into Appointcode Values ('A1','นัดชำระเงิน')")
+        Using ui As New UiDriver
+            Main.ToolsBtnAppoint.PerformClick()
+            Dim f As Frm_appoint = CType(Opened("Frm_appoint"), Frm_appoint)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนเลขที่เอกสาร โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.BtnAutorun.PerformClick()
+            f.TxtDays.DateTime = Today.AddDays(3)
+            f.TxtAppointcode.Text = "A1"
+            f.TxtAppointcode.Focus() : f.TxtContractno.Focus()
+            f.TxtContractno.Text = "C001"
+            f.TxtPart1.Focus()
+            f.TxtPart1.Text = "นัดชำระงวดที่ 1"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"AP00001", "A1", "นัดชำระเงิน", "1", "สมชาย ใจดี"}, Query("Select Docno,Appointcode,Appointdes,ARcardtype,Arname From Appoint").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Dim find As Action(Of Form) = Sub(s)
+                                              Dim seek As Frm_seekappoint = CType(s, Frm_seekappoint)
+                                              seek.RadioButton3.Checked = True
+                                              seek.TxtBeginday.DateTime = Today
+                                              seek.TxtEndday.DateTime = Today.AddDays(7)
+                                              seek.BtnSeek.PerformClick()
+                                              seek.GridView.PerformDoubleClick()
+                                          End Sub
+            ui.OnForm("Frm_seekappoint", find)
+            f.BtnSeekDoc.PerformClick()
+            Assert.Equal(Today.AddDays(3), f.TxtDays.DateTime)
+            f.TxtPart1.Text = "เลื่อนนัด"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("เลื่อนนัด", Query("Select Part1 From Appoint").Rows(0)(0))
+            ui.OnForm("Frm_seekappoint", find)
+            f.BtnSeekDoc.PerformClick()
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(1, StiReport.LastReport.Tables("Appoint").Rows.Count)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal(0, Query("Select * From Appoint").Rows.Count)
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
