@@ -227,6 +227,32 @@ Public Class MoneyTests
             Assert.Equal(1, StiReport.LastReport.Tables("Appoint").Rows.Count)
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Appoint").Rows.Count)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub DiscountRatesAreSavedPrintedAndDeleted()
+        NewDatabase()
+        Using ui As New UiDriver
+            Main.ToolsBtnReduce.PerformClick()
+            Dim f As Frm_reduce = CType(Opened("Frm_reduce"), Frm_reduce)
+            f.BtnDeleteItem.PerformClick()
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนข้อมูล โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.BtnAddItem.PerformClick()
+            f.BtnAddItem.PerformClick()
+            Dim grid = f.GridView
+            grid.MoveFirst()
+            grid.SetFocusedRowCellValue(grid.Columns("Interres"), 50D)
+            grid.MoveNext()
+            grid.SetFocusedRowCellValue(grid.Columns("Interres"), 40D)
+            grid.SetFocusedRowCellValue(grid.Columns("Vat"), 10D)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"1:50:0", "2:40:10"}, Query("Select Item,Interres,Vat From Reduce Order By Item").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).ToArray())
+            Assert.Equal(2, f.GridView.RowCount)
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(2, StiReport.LastReport.Tables("Reduce").Rows.Count)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal(0, Query("Select * From Reduce").Rows.Count)
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
