@@ -253,6 +253,52 @@ Public Class MoneyTests
             Assert.Equal(2, StiReport.LastReport.Tables("Reduce").Rows.Count)
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Reduce").Rows.Count)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub DirectMailIsMadeFoundEditedPrintedAndDeleted()
+        NewContract()
+        Exec("Insert Into Arhistory (IDCard,Artitle,Arname,Araddr1,Araddr2) Values ('2222','นาง','สมศรี มีสุข','2 ถนนสอง','เชียงใหม่')")
+        Using ui As New UiDriver
+            Main.ToolsBtnDirectmail.PerformClick()
+            Dim f As Frm_directmail = CType(Opened("Frm_directmail"), Frm_directmail)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("ไม่มีการป้อนรหัสการพิมพ์ โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtDirectmailcode.Text = "DM1"
+            f.TxtDirectmaildes.Text = "แจ้งวันหยุด"
+            Dim grid = f.GridViewDetail
+            grid.MoveFirst()
+            grid.SetFocusedRowCellValue(grid.Columns("IDCard"), "1111")
+            grid.MoveNext()
+            ui.OnForm("Frm_seekarhistory", Sub(s)
+                                               Dim seek As Frm_seekarhistory = CType(s, Frm_seekarhistory)
+                                               seek.RadioButton2.Checked = True
+                                               seek.TxtSeek.Text = "2222"
+                                               seek.BtnSeek.PerformClick()
+                                               seek.GridView.PerformDoubleClick()
+                                           End Sub)
+            f.RepositoryItemButtonEdit1.PerformClick()
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"1111:สมชาย ใจดี", "2222:สมศรี มีสุข"}, Query("Select IDCard,Arname From Directmaildetail Order By IDCard").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToArray())
+            Dim find As Action(Of Form) = Sub(s)
+                                              Dim seek As Frm_seekdirectmail = CType(s, Frm_seekdirectmail)
+                                              seek.TxtSeek.Text = "วันหยุด"
+                                              seek.BtnSeek.PerformClick()
+                                              seek.GridView.PerformDoubleClick()
+                                          End Sub
+            ui.OnForm("Frm_seekdirectmail", find)
+            f.BtnSeekDoc.PerformClick()
+            Assert.Equal("DM1", f.TxtDirectmailcode.Text)
+            f.GridViewDetail.MoveFirst()
+            f.BtnDeleteDatail.PerformClick()
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"2222"}, Query("Select IDCard From Directmaildetail").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            ui.OnForm("Frm_seekdirectmail", find)
+            f.BtnSeekDoc.PerformClick()
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal("เชียงใหม่", StiReport.LastReport.Tables("View_directmail").Rows(0)("Araddr2s"))
+            f.ToolStripDel.PerformClick()
+            Assert.Equal(0, Query("Select * From Directmailhead").Rows.Count + Query("Select * From Directmaildetail").Rows.Count)
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
