@@ -299,6 +299,61 @@ Public Class MoneyTests
             Assert.Equal("เชียงใหม่", StiReport.LastReport.Tables("View_directmail").Rows(0)("Araddr2s"))
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Directmailhead").Rows.Count + Query("Select * From Directmaildetail").Rows.Count)
+        End Using
+    End Sub
+    ' Opens a receipt on C001 and lets the screen work out what is due.
+    Private Shared Function NewReceipt() As Frm_bill
+        Main.ToolsBtnBill.PerformClick()
+        Dim f As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
+        f.TxtContractno.Text = "C001"
+        f.TxtContractno.Focus() : f.TxtComments.Focus()
+        f.BtnCalmoney.PerformClick()
+        f.BtnAutorun.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ClosingReceiptTakesTheDiscountAndDepositAndItsCancelGivesThemBack()
+        NewContract()
+        Exec("Update Arcarddetail Set Interres_remain=300 Where Item=1")
+        Exec("Insert Into Reduce Values (1,50,0)")
+        Exec("Insert Into Depositdetail Values ('C001',1,?,'',500,0,500,'N')", CheckDate(Today))
+        Using ui As New UiDriver
+            Dim f As Frm_bill = NewReceipt()
+            f.GridViewDetail.MoveFirst()
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Itemend"), 3D) ' pay off all three
+            Assert.Equal(150D, f.TxtReduceclose.Value) ' 50 % of the interest still to come
+            Assert.Equal(3100D - 150D - 500D, f.TxtRealpay.Value)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("2", Query("Select Cardstatus From Arcardhead").Rows(0)(0))
+            Assert.Equal("0:Y", Query("Select Depositremain,Status From Depositdetail").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).Single())
+            f.TxtContractno.Text = "C001"
+            f.BtnCalmoney.PerformClick()
+            Assert.Equal("เลขสัญญานี้ได้ปิดบัญชีหรือยกเลิกไปแล้ว โปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtRefNo.Text = "RF00001"
+            f.TxtRefNo.Focus() : f.TxtComments.Focus()
+            f.ToolStripDel.PerformClick()
+            Assert.Equal("1", Query("Select Cardstatus From Arcardhead").Rows(0)(0))
+            Assert.Equal(0, Query("Select * From Arcarddetail Where Status='Y'").Rows.Count + Query("Select * From Depositref").Rows.Count)
+            Assert.Equal("500:N", Query("Select Depositremain,Status From Depositdetail").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).Single())
+            Console.WriteLine(String.Join(" | ", ui.Messages))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TemporaryReceiptRunsItsOwnNumberAndRoundsThePay()
+        NewContract()
+        myRunDigit = "3"
+        Exec("Update Arcardhead Set Artype='N'")
+        Exec("Update Docno Set Refnodocrun=41, Billtempdocrun=8")
+        Exec("Update Fineformula Set Finetype2=50.4")
+        Using ui As New UiDriver
+            Dim f As Frm_bill = NewReceipt()
+            Assert.Equal(2100.8D, f.TxtTotalall.Value)
+            Assert.Equal(2101D, f.TxtRealpay.Value)
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("RF042:BT009", Query("Select RefNo,Docno From Billhead").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).Single())
+            Assert.Equal("42:9:0", Query("Select Refnodocrun,Billtempdocrun,Billrecvdocrun From Docno").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).Single())
             Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
