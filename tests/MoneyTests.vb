@@ -336,7 +336,6 @@ Public Class MoneyTests
             Assert.Equal("1", Query("Select Cardstatus From Arcardhead").Rows(0)(0))
             Assert.Equal(0, Query("Select * From Arcarddetail Where Status='Y'").Rows.Count + Query("Select * From Depositref").Rows.Count)
             Assert.Equal("500:N", Query("Select Depositremain,Status From Depositdetail").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).Single())
-            Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
     End Sub
 
@@ -354,7 +353,19 @@ Public Class MoneyTests
             f.ToolStripSave.PerformClick()
             Assert.Equal("RF042:BT009", Query("Select RefNo,Docno From Billhead").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).Single())
             Assert.Equal("42:9:0", Query("Select Refnodocrun,Billtempdocrun,Billrecvdocrun From Docno").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).Single())
-            Console.WriteLine(String.Join(" | ", ui.Messages))
         End Using
+    End Sub
+    <Fact>
+    Public Sub FineFollowsTheContractsFineType()
+        NewContract()
+        Exec("Update Fineformula Set Finetype1=2, Finetype3=5")
+        Dim fines As New List(Of Decimal)
+        For Each type As String In {"1", "2", "3", "4"}
+            Exec("Update Arcardhead Set Finetype=?", type)
+            fines.Add(CalcFine(New OleDb.OleDbConnection(myStrConn), "C001", Today))
+        Next
+        ' 1: 2 % a month on what is due plus the fine so far; 2: 50 an overdue instalment;
+        ' 3: 5 % of an instalment times the instalments overdue; 4: 1 % of that.
+        Assert.Equal({40.4D, 100D, 100D, 20D}, fines.ToArray())
     End Sub
 End Class
