@@ -29,18 +29,26 @@ Public Class MoneyTests
         Next
     End Sub
 
+    ' Opens a receipt on C001 and lets the screen work out what is due.
+    Private Shared Function NewReceipt(Optional ByVal quickBar As Boolean = False) As Frm_bill
+        If quickBar Then Main.BtnQ3.PerformClick() Else Main.ToolsBtnBill.PerformClick()
+        Dim f As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
+        f.TxtContractno.Text = "C001"
+        f.TxtContractno.Focus() : f.TxtComments.Focus()
+        f.BtnCalmoney.PerformClick()
+        f.BtnAutorun.PerformClick()
+        Return f
+    End Function
+
     <Fact>
     Public Sub ReceiptTakesTheDueInstalmentsWithFineInTwoPayTypes()
         NewContract()
         Using ui As New UiDriver
             Main.ToolsBtnBill.PerformClick()
-            Dim f As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
-            f.ToolStripSave.PerformClick()
+            CType(Opened("Frm_bill"), Frm_bill).ToolStripSave.PerformClick()
             Assert.Equal("ไม่มีการป้อนเลขที่สัญญา โปรดตรวจสอบ ! ", ui.Messages.Last())
-            f.TxtContractno.Text = "C001"
-            f.TxtContractno.Focus() : f.TxtComments.Focus()
+            Dim f As Frm_bill = NewReceipt()
             Assert.Equal("สมชาย ใจดี", f.TxtArname.Text)
-            f.BtnCalmoney.PerformClick()
             Assert.Equal(2100D, f.TxtRealpay.Value)
             Dim pay = f.GridViewPay
             pay.MoveFirst()
@@ -48,7 +56,6 @@ Public Class MoneyTests
             pay.MoveNext()
             pay.SetFocusedRowCellValue(pay.Columns("Payby"), "3 = เช็ค")
             pay.SetFocusedRowCellValue(pay.Columns("Paybymoney"), 1000D)
-            f.BtnAutorun.PerformClick()
             f.ToolStripSave.PerformClick()
             Assert.Equal("", f.TxtRefNo.Text)
             Assert.Equal({"RF00001", "RC00001", "2100"}, Query("Select RefNo,Docno,Realpay From Billhead").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
@@ -127,14 +134,9 @@ Public Class MoneyTests
             f.ToolStripSave.PerformClick()
             Assert.Equal({"1:2000:2000", "2:1000:1000"}, Query("Select Item,Deposit,Depositremain From Depositdetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)).ToArray())
 
-            Main.BtnQ3.PerformClick()
-            Dim bill As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
-            bill.TxtContractno.Text = "C001"
-            bill.TxtContractno.Focus() : bill.TxtComments.Focus()
-            bill.BtnCalmoney.PerformClick()
+            Dim bill As Frm_bill = NewReceipt(True)
             Assert.Equal(2100D, bill.TxtDepositmoney.Value) ' no more than the receipt's total
             Assert.Equal(0D, bill.TxtRealpay.Value)
-            bill.BtnAutorun.PerformClick()
             bill.ToolStripSave.PerformClick()
             Assert.Equal({"1:2000:0:Y", "2:100:900:N"}, Query("Select Item,Cutdeposit,Depositremain,Status From Depositdetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2) & ":" & r(3)).ToArray())
             bill.Close()
@@ -301,16 +303,6 @@ Public Class MoneyTests
             Assert.Equal(0, Query("Select * From Directmailhead").Rows.Count + Query("Select * From Directmaildetail").Rows.Count)
         End Using
     End Sub
-    ' Opens a receipt on C001 and lets the screen work out what is due.
-    Private Shared Function NewReceipt() As Frm_bill
-        Main.ToolsBtnBill.PerformClick()
-        Dim f As Frm_bill = CType(Opened("Frm_bill"), Frm_bill)
-        f.TxtContractno.Text = "C001"
-        f.TxtContractno.Focus() : f.TxtComments.Focus()
-        f.BtnCalmoney.PerformClick()
-        f.BtnAutorun.PerformClick()
-        Return f
-    End Function
 
     <Fact>
     Public Sub ClosingReceiptTakesTheDiscountAndDepositAndItsCancelGivesThemBack()
