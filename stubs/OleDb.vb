@@ -66,7 +66,6 @@ Namespace NorsaTor
             Public Property ConnectionString As String
             Friend Db As SqliteConnection
             Friend Trans As OleDbTransaction
-            Friend ReadOnly Readers As New List(Of OleDbDataReader)
 
             Public Sub New()
             End Sub
@@ -108,9 +107,6 @@ Namespace NorsaTor
             End Sub
 
             Public Sub Close()
-                For Each r In Readers.ToArray()
-                    r.Close()
-                Next
                 If Db IsNot Nothing Then Db.Dispose()
                 Db = Nothing
                 Trans = Nothing
@@ -212,51 +208,69 @@ Namespace NorsaTor
             End Function
 
             Public Function ExecuteReader() As OleDbDataReader
-                Return New OleDbDataReader(Build().ExecuteReader(), Connection)
+                Using cmd = Build()
+                    Return New OleDbDataReader(cmd.ExecuteReader())
+                End Using
             End Function
 
             Public Sub Dispose() Implements IDisposable.Dispose
             End Sub
         End Class
 
+        ' Takes its rows at once and lets go of the SQLite statement, so (as with Jet) a reader left
+        ' open, even on a connection the code has dropped, keeps no other connection from writing.
         Public Class OleDbDataReader
             Implements IDisposable
-            Friend ReadOnly R As SqliteDataReader
-            Private ReadOnly Conn As OleDbConnection
+            Private ReadOnly Rows As New List(Of Object())
+            Private At As Integer = -1
+            Friend ReadOnly Names As New List(Of String), Types As New List(Of Type), TypeNames As New List(Of String)
 
-            Friend Sub New(r As SqliteDataReader, c As OleDbConnection)
-                Me.R = r
-                Conn = c
-                c.Readers.Add(Me)
+            Friend Sub New(r As SqliteDataReader)
+                Using r
+                    While r.Read()
+                        Dim v(r.FieldCount - 1) As Object
+                        For i = 0 To v.Length - 1
+                            v(i) = FromDb(r, i)
+                        Next
+                        Rows.Add(v)
+                    End While
+                    For i = 0 To r.FieldCount - 1
+                        Names.Add(r.GetName(i))
+                        Types.Add(r.GetFieldType(i))
+                        TypeNames.Add(r.GetDataTypeName(i))
+                    Next
+                End Using
             End Sub
 
             Public Function Read() As Boolean
-                Return R.Read()
+                If At < Rows.Count Then At += 1
+                Return At < Rows.Count
             End Function
 
             Public ReadOnly Property HasRows As Boolean
                 Get
-                    Return R.HasRows
+                    Return Rows.Count > 0
                 End Get
             End Property
 
             Public ReadOnly Property FieldCount As Integer
                 Get
-                    Return R.FieldCount
+                    Return Names.Count
                 End Get
             End Property
 
             Public Function GetName(i As Integer) As String
-                Return R.GetName(i)
+                Return Names(i)
             End Function
 
             Public Function GetValue(i As Integer) As Object
-                Return FromDb(R, i)
+                If At < 0 OrElse At >= Rows.Count Then Throw New InvalidOperationException("No data exists for the row/column.")
+                Return Rows(At)(i)
             End Function
 
             Public Function GetOrdinal(name As String) As Integer
-                For i = 0 To R.FieldCount - 1
-                    If String.Equals(R.GetName(i), name, StringComparison.OrdinalIgnoreCase) Then Return i
+                For i = 0 To Names.Count - 1
+                    If String.Equals(Names(i), name, StringComparison.OrdinalIgnoreCase) Then Return i
                 Next
                 Throw New IndexOutOfRangeException(name)
             End Function
@@ -274,8 +288,6 @@ Namespace NorsaTor
             End Property
 
             Public Sub Close()
-                R.Close()
-                Conn.Readers.Remove(Me)
             End Sub
 
             Public Sub Dispose() Implements IDisposable.Dispose
@@ -324,8 +336,8 @@ Namespace NorsaTor
                             used.Add(name)
                             cols(i) = dataTable.Columns(name)
                             If cols(i) IsNot Nothing Then Continue For
-                            Dim type = r.R.GetFieldType(i)
-                            If String.IsNullOrEmpty(r.R.GetDataTypeName(i)) Then
+                            Dim type = r.Types(i)
+                            If String.IsNullOrEmpty(r.TypeNames(i)) Then
                                 Dim at = i
                                 Dim values = rows.Select(Function(v) v(at)).Where(Function(x) Not IsDBNull(x)).ToList()
                                 type = If(values.Any(Function(x) TypeOf x Is Decimal), GetType(Decimal), If(values.Count > 0, values(0).GetType(), GetType(Object)))

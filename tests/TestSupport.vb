@@ -82,6 +82,8 @@ Public Class UiDriver
 
     Public ReadOnly Messages As New List(Of String)
     Public Failure As Exception
+    ' The button a question is answered with (e.g. DialogResult.Yes); None closes boxes unanswered.
+    Public Answer As DialogResult = DialogResult.None
     Private ReadOnly actions As New Dictionary(Of String, Action(Of Form))
     Private WithEvents Ticker As New Timer With {.Interval = 50}
 
@@ -100,7 +102,8 @@ Public Class UiDriver
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
-                f.Close()
+                Dim press As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = Answer.ToString())
+                If press IsNot Nothing Then press.PerformClick() Else f.Close()
                 boxes = True
             End If
         Next
