@@ -1,6 +1,14 @@
 Imports NorsaTor
+Imports DevComponents.DotNetBar.Rendering
+Imports Stimulsoft.Report
 
+' The administration jobs, each from its Frm_main item: users, permissions, company settings,
+' document numbers and the program log.
 Public Class AdminTests
+    Private Shared Function Rows(ByVal sql As String) As String()
+        Return Query(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
+    End Function
+
     <Fact>
     Public Sub UsersAddedEditedFoundDeletedAndOneLogsIn()
         NewDatabase()
@@ -18,9 +26,7 @@ Public Class AdminTests
                                                 Dim seek = CType(s, Frm_seekpersoncode)
                                                 seek.TxtSeek.Text = "Somsri"
                                                 seek.BtnSeek.PerformClick()
-                                                Console.WriteLine("seek rows " & seek.GridView.RowCount & String.Join("|", ui.Messages))
                                                 seek.GridView.PerformDoubleClick()
-                                                seek.Close()
                                             End Sub)
             f.BtnSeek.PerformClick()
             Assert.Equal("Somsri", f.TxtPersonname.Text)
@@ -28,8 +34,7 @@ Public Class AdminTests
             f.ToolStripSave.PerformClick()
             f.TxtPersoncode.Text = "002"
             f.ToolStripDel.PerformClick()
-            Assert.Equal({"001,Admin,1234,Y", "003,Somsri,ijkl,Y"}, Query("Select * From Personcode Order By Personcode").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
-            Console.WriteLine(String.Join("|", ui.Messages))
+            Assert.Equal({"001,Admin,1234,Y", "003,Somsri,ijkl,Y"}, Rows("Select * From Personcode Order By Personcode"))
             ui.OnForm("Frm_login", Sub(l)
                                        Dim login = CType(l, Frm_login)
                                        login.ComboUserName.SelectedItem = "003 : Somsri"
@@ -48,14 +53,14 @@ Public Class AdminTests
             ui.Answer = DialogResult.Yes
             Main.ToolsBtnPermit.PerformClick()
             Dim f = CType(Opened("Frm_permission"), Frm_permission)
-            ui.OnForm("Frm_seekpersoncode", Sub(s)
-                                                CType(s, Frm_seekpersoncode).BtnSeek.PerformClick()
-                                                CType(s, Frm_seekpersoncode).GridView.PerformDoubleClick()
-                                            End Sub)
+            Dim pickUser = Sub(s As Form)
+                               CType(s, Frm_seekpersoncode).BtnSeek.PerformClick()
+                               CType(s, Frm_seekpersoncode).GridView.PerformDoubleClick()
+                           End Sub
+            ui.OnForm("Frm_seekpersoncode", pickUser)
             f.BtnSeek.PerformClick()
             Assert.Equal("001", f.TxtUsercode.Text)
             f.GridControl.Focus()
-            Console.WriteLine("focus " & f.GridControl.ContainsFocus)
             ui.OnForm("Frm_seekformlist", Sub(s)
                                               Dim seek = CType(s, Frm_seekformlist)
                                               seek.RadioButton2.Checked = True
@@ -67,17 +72,81 @@ Public Class AdminTests
             f.RepositoryItemButtonEdit1.PerformClick()
             Assert.Equal("ตั้งค่าเลขที่เอกสาร", f.GridView.GetFocusedRowCellValue("Formtext"))
             f.GridView.SetFocusedRowCellValue(f.GridView.Columns("Canadd"), True)
-            Console.WriteLine("before " & f.GridView.RowCount & " " & CStr(f.GridView.GetRowCellValue(0, "Formname")) & " " & f.GridControl.ContainsFocus & f.TxtUsercode.Focused)
-            AddHandler f.TxtUsercode.Leave, Sub() Console.WriteLine("leave " & Environment.StackTrace)
             f.ToolStripAdd.PerformClick()
-            Console.WriteLine(String.Join("|", ui.Messages))
-            For Each r As DataRow In Query("Select * From Permission").Rows
-                Console.WriteLine(String.Join(",", r.ItemArray))
-            Next
+            ui.OnForm("Frm_seekpersoncode", pickUser)
+            f.BtnSeek.PerformClick()
+            Assert.Equal(1, f.GridView.RowCount)
+            Assert.Equal({"Frm_docno", "False", "True"}, {"Formname", "Canopen", "Canadd"}.Select(Function(c) CStr(f.GridView.GetRowCellValue(0, c))))
             Main.ToolsBtnDocno.PerformClick()
             Assert.Null(Opened("Frm_docno"))
             Main.mnuPersoncode.PerformClick()
             Assert.NotNull(Opened("Frm_personcode"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompanySettingsSavedTakeEffect()
+        NewDatabase()
+        Using ui As New UiDriver
+            Main.ToolsBtnCompany.PerformClick()
+            Dim f = CType(Opened("Frm_company"), Frm_company)
+            Assert.Equal("บริษัท ตัวอย่าง จำกัด", f.TxtCompanyname.Text)
+            f.TxtCompanyname.Text = "บริษัท ทดสอบ จำกัด"
+            f.TxtTaxrate.Value = 10
+            f.ComboRunningdigit.Text = "4"
+            f.ComboFormcolor.SelectedIndex = 2
+            f.ComboFinetype.SelectedIndex = 2
+            f.TxtFinetype2.Value = 1.5D
+            f.ToolStripSave.PerformClick()
+            Assert.True(f.IsDisposed)
+            Assert.Equal(eOffice2007ColorScheme.Blue, Main.MainRibbonControl.Office2007ColorTable)
+            Assert.Equal({"บริษัท ทดสอบ จำกัด", "10", "4", "0004", "2"}, {myCompanyName, CStr(myTaxrate), myRunDigit, RunDigit(4), myFinetype})
+            Assert.Equal({"บริษัท ทดสอบ จำกัด,10,4,3,2"}, Rows("Select Companyname,Taxrate,Runningdigit,Formcolor,Finetype From Company"))
+            Main.ToolsBtnCompany.PerformClick()
+            f = CType(Opened("Frm_company"), Frm_company)
+            Assert.Equal({"3 = Blue", "2 = แบบที่ 2", "1.5"}, {f.ComboFormcolor.Text, f.ComboFinetype.Text, CStr(f.TxtFinetype2.Value)})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocumentNumbersShownAndSaved()
+        NewDatabase()
+        Using ui As New UiDriver
+            Main.ToolsBtnDocno.PerformClick()
+            Dim f = CType(Opened("Frm_docno"), Frm_docno)
+            Assert.Equal("IV", f.TxtBilltaxdocref.Text)
+            f.TxtBilltaxdocref.Text = "TX"
+            f.TxtBilltaxdocrun.Value = 25
+            f.TxtLoancarddocrun.Value = 7
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"TX,25,LN,7"}, Rows("Select Billtaxdocref,Billtaxdocrun,Loancarddocref,Loancarddocrun From Docno"))
+            Main.ToolsBtnDocno.PerformClick()
+            f = CType(Opened("Frm_docno"), Frm_docno)
+            Assert.Equal({"TX", "25"}, {f.TxtBilltaxdocref.Text, CStr(f.TxtBilltaxdocrun.Value)})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProgramLogListedByTypeAndDateDeletedAndPrinted()
+        NewDatabase()
+        For Each e In {({"บันทึกประวัติ", "A", "01/03/2024"}), ({"บันทึกประวัติ", "E", "02/03/2024"}), ({"ใบเสร็จ", "A", "02/03/2024"}), ({"ใบเสร็จ", "A", "20/03/2024"})}
+            Query("Insert Into Programlog (Systemevent,Formname,Refdoc,Days,Times,Eventdata,Usercode) Values (?,'Frm_x','R1',?,'10:00',?,'001')", e(0), e(2), e(1))
+        Next
+        Using ui As New UiDriver
+            Main.ToolsBtnProgramlog.PerformClick()
+            Dim f = CType(Opened("Frm_programlog"), Frm_programlog)
+            Assert.Equal({"ทั้งหมด", "บันทึกประวัติ", "ใบเสร็จ"}, f.ComboSystemevent.Items.Cast(Of Object).Select(Function(x) CStr(x)))
+            f.TxtBeginday.DateTime = #3/1/2024#
+            f.TxtEndday.DateTime = #3/10/2024#
+            f.ComboEventdata.SelectedIndex = 1
+            Assert.Equal(2, f.GridView.RowCount)
+            f.ComboSystemevent.SelectedIndex = 2
+            Assert.Equal("ใบเสร็จ", f.GridView.GetRowCellValue(0, "Systemevent"))
+            Assert.Equal(1, f.GridView.RowCount)
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal(1, StiReport.LastReport.Tables("Programlog").Rows.Count)
+            f.ToolStripDel.PerformClick()
+            Assert.Equal({"1", "2", "4"}, Rows("Select Item From Programlog Order By Item"))
         End Using
     End Sub
 End Class
