@@ -149,4 +149,107 @@ Public Class AdminTests
             Assert.Equal({"1", "2", "4"}, Rows("Select Item From Programlog Order By Item"))
         End Using
     End Sub
+
+    ' Rules the jobs rest on.
+
+    <Fact>
+    Public Sub AnEmptyCodeIsRefusedAndOnlyProgramUsersAreOfferedAtLogin()
+        NewDatabase()
+        Using ui As New UiDriver
+            Main.mnuPersoncode.PerformClick()
+            Dim f = CType(Opened("Frm_personcode"), Frm_personcode)
+            f.TxtPersonname.Text = "ไม่มีรหัส"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"ไม่มีการป้อนรหัสโปรดตรวจสอบ ! "}, ui.Messages)
+            f.TxtPersoncode.Text = "004"
+            f.TxtPersonname.Text = "Clerk"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal({"001,Admin,1234,Y", "004,Clerk,,N"}, Rows("Select * From Personcode Order By Personcode"))
+            ui.OnForm("Frm_login", Sub(l)
+                                       Assert.Equal({"001 : Admin"}, CType(l, Frm_login).ComboUserName.Items.Cast(Of Object).Select(Function(x) CStr(x)))
+                                       l.Close()
+                                   End Sub)
+            Main.ToolsBtnLogin.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AScreenHonoursTheRightsItOpensWith()
+        NewDatabase()
+        Query("Insert Into Permission Values ('001','Frm_docno','',1,0,1,1,1,1)")
+        Using ui As New UiDriver
+            Main.ToolsBtnDocno.PerformClick()
+            Dim f = CType(Opened("Frm_docno"), Frm_docno)
+            Assert.False(f.ToolStripSave.Enabled)
+            f.TxtBilltaxdocrun.Value = 25
+            GetType(Form).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.F2)})
+            Assert.Empty(ui.Messages)
+            Assert.Equal({"0"}, Rows("Select Billtaxdocrun From Docno"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavingRightsAgainReplacesTheUsersRows()
+        NewDatabase()
+        Using ui As New UiDriver
+            ui.Answer = DialogResult.Yes
+            Main.ToolsBtnPermit.PerformClick()
+            Dim f = CType(Opened("Frm_permission"), Frm_permission)
+            Dim pickUser = Sub(s As Form)
+                               CType(s, Frm_seekpersoncode).BtnSeek.PerformClick()
+                               CType(s, Frm_seekpersoncode).GridView.PerformDoubleClick()
+                           End Sub
+            ui.OnForm("Frm_seekpersoncode", pickUser)
+            f.BtnSeek.PerformClick()
+            f.GridControl.Focus()
+            f.BtnAddAuto.PerformClick()
+            f.ToolStripAdd.PerformClick()
+            Dim screens As Integer = Query("Select * From Formlist").Rows.Count
+            Assert.Equal(screens, Query("Select * From Permission Where Personcode='001' And Canopen And Candesign").Rows.Count)
+            ui.OnForm("Frm_seekpersoncode", pickUser)
+            f.BtnSeek.PerformClick()
+            f.GridControl.Focus()
+            f.GridView.MoveFirst()
+            f.BtnRemoveItem.PerformClick()
+            f.GridView.SetFocusedRowCellValue(f.GridView.Columns("Canprint"), False)
+            f.ToolStripAdd.PerformClick()
+            Assert.Equal({CStr(screens - 1), "1"}, {CStr(Query("Select * From Permission").Rows.Count), CStr(Query("Select * From Permission Where Not Canprint").Rows.Count)})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFailedCompanySaveChangesNothing()
+        NewDatabase()
+        myCompanyName = "บริษัท ตัวอย่าง จำกัด"
+        Using ui As New UiDriver
+            Main.ToolsBtnCompany.PerformClick()
+            Dim f = CType(Opened("Frm_company"), Frm_company)
+            f.TxtCompanyname.Text = "บริษัท ทดสอบ จำกัด"
+            f.TxtFinetype1.Value = 3
+            f.ComboRunningdigit.Text = "x"
+            f.ToolStripSave.PerformClick()
+            Assert.StartsWith("ไม่สามารถจัดการข้อมูล เนื่องจาก", ui.Messages.Last())
+            Assert.Equal({"บริษัท ตัวอย่าง จำกัด,0"}, Rows("Select Companyname,Finetype1 From Company,Fineformula"))
+            Assert.Equal("บริษัท ตัวอย่าง จำกัด", myCompanyName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyLogRangePrintsNothingAndAllTypesDeleteTheWholeRange()
+        NewDatabase()
+        For Each d In {"01/03/2024", "02/03/2024", "20/03/2024"}
+            Query("Insert Into Programlog (Systemevent,Days,Eventdata) Values ('x',?,'A')", d)
+        Next
+        Using ui As New UiDriver
+            Main.ToolsBtnProgramlog.PerformClick()
+            Dim f = CType(Opened("Frm_programlog"), Frm_programlog)
+            f.ToolStripPrint.PerformClick()
+            Assert.Null(StiReport.LastReport.ReportFile)
+            Assert.Equal("ไม่พบข้อมูลที่ต้องการรายงานโปรดตรวจสอบ ! ", ui.Messages.Last())
+            f.TxtBeginday.DateTime = #3/1/2024#
+            f.TxtEndday.DateTime = #3/2/2024#
+            f.ToolStripDel.PerformClick()
+            Assert.Equal({"3"}, Rows("Select Item From Programlog"))
+        End Using
+    End Sub
 End Class
