@@ -9,6 +9,12 @@ Public Class AdminTests
         Return Query(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
     End Function
 
+    ' In the user seek screen: list every user and take the first.
+    Private Shared Sub PickFirstUser(ByVal s As Form)
+        CType(s, Frm_seekpersoncode).BtnSeek.PerformClick()
+        CType(s, Frm_seekpersoncode).GridView.PerformDoubleClick()
+    End Sub
+
     <Fact>
     Public Sub UsersAddedEditedFoundDeletedAndOneLogsIn()
         NewDatabase()
@@ -53,11 +59,7 @@ Public Class AdminTests
             ui.Answer = DialogResult.Yes
             Main.ToolsBtnPermit.PerformClick()
             Dim f = CType(Opened("Frm_permission"), Frm_permission)
-            Dim pickUser = Sub(s As Form)
-                               CType(s, Frm_seekpersoncode).BtnSeek.PerformClick()
-                               CType(s, Frm_seekpersoncode).GridView.PerformDoubleClick()
-                           End Sub
-            ui.OnForm("Frm_seekpersoncode", pickUser)
+            ui.OnForm("Frm_seekpersoncode", AddressOf PickFirstUser)
             f.BtnSeek.PerformClick()
             Assert.Equal("001", f.TxtUsercode.Text)
             f.GridControl.Focus()
@@ -73,7 +75,7 @@ Public Class AdminTests
             Assert.Equal("ตั้งค่าเลขที่เอกสาร", f.GridView.GetFocusedRowCellValue("Formtext"))
             f.GridView.SetFocusedRowCellValue(f.GridView.Columns("Canadd"), True)
             f.ToolStripAdd.PerformClick()
-            ui.OnForm("Frm_seekpersoncode", pickUser)
+            ui.OnForm("Frm_seekpersoncode", AddressOf PickFirstUser)
             f.BtnSeek.PerformClick()
             Assert.Equal(1, f.GridView.RowCount)
             Assert.Equal({"Frm_docno", "False", "True"}, {"Formname", "Canopen", "Canadd"}.Select(Function(c) CStr(f.GridView.GetRowCellValue(0, c))))
@@ -195,18 +197,14 @@ Public Class AdminTests
             ui.Answer = DialogResult.Yes
             Main.ToolsBtnPermit.PerformClick()
             Dim f = CType(Opened("Frm_permission"), Frm_permission)
-            Dim pickUser = Sub(s As Form)
-                               CType(s, Frm_seekpersoncode).BtnSeek.PerformClick()
-                               CType(s, Frm_seekpersoncode).GridView.PerformDoubleClick()
-                           End Sub
-            ui.OnForm("Frm_seekpersoncode", pickUser)
+            ui.OnForm("Frm_seekpersoncode", AddressOf PickFirstUser)
             f.BtnSeek.PerformClick()
             f.GridControl.Focus()
             f.BtnAddAuto.PerformClick()
             f.ToolStripAdd.PerformClick()
             Dim screens As Integer = Query("Select * From Formlist").Rows.Count
             Assert.Equal(screens, Query("Select * From Permission Where Personcode='001' And Canopen And Candesign").Rows.Count)
-            ui.OnForm("Frm_seekpersoncode", pickUser)
+            ui.OnForm("Frm_seekpersoncode", AddressOf PickFirstUser)
             f.BtnSeek.PerformClick()
             f.GridControl.Focus()
             f.GridView.MoveFirst()
