@@ -28,6 +28,7 @@ Public Module TestSupport
         mySetTax = "N"
         mySeekauto = "N"
         myFinetype = "1"
+        myDayadj = 0
         myDatebegin = #1/1/2008#
         myReportPath = Application.StartupPath & "\Reports"
         myActivate = "N"
