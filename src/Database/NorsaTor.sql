@@ -85,7 +85,7 @@ CREATE TABLE Arhistory (
   Araddr2_office TEXT, Artel_office TEXT, Arfax_office TEXT, Arhome TEXT, Arlevel TEXT, Photopath TEXT,
   Mappath TEXT, SMS TEXT);
 CREATE TABLE Arcardhead (
-  Contractno TEXT PRIMARY KEY, Days DATETIME, IDCard TEXT, Artitle TEXT, Arname TEXT, Artype TEXT,
+  Contractno TEXT PRIMARY KEY, Days DATETIME, IDCard TEXT NOT NULL CHECK (IDCard <> ''), Artitle TEXT, Arname TEXT, Artype TEXT,
   Cardstatus TEXT, Stgroup TEXT, Refproduct TEXT, Quan "DECIMAL(18,2) REAL", Amount "DECIMAL(18,2) REAL",
   Price "DECIMAL(18,2) REAL", Down "DECIMAL(18,2) REAL", Loan "DECIMAL(18,2) REAL",
   Interestrate "DECIMAL(18,2) REAL", Interesttype TEXT, Paymenttype TEXT, Payment "DECIMAL(18,2) REAL",
