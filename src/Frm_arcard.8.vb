@@ -414,9 +414,8 @@ Partial Public Class Frm_arcard
     End Sub
 
     Private Sub TxtFirstpayday_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFirstpayday.Leave
-        ' The pay day is the first two characters of the date's text in the current culture. This
-        ' holds only where the day comes first as two digits.
-        TxtPayday.Value = CInt(Mid(TxtFirstpayday.DateTime, 1, 2))
+        ' The pay day is the day of the month of the first pay day.
+        TxtPayday.Value = TxtFirstpayday.DateTime.Day
         Call CalcFunc(Mid(ComboInteresttype.Text, 1, 1), Mid(ComboPaymenttype.Text, 1, 1), TxtLoan.Value, TxtInterestrate.Value, TxtPayment.Value, Mid(ComboTaxtype.Text, 1, 1), TxtTaxrate.Value)
     End Sub
 

@@ -194,7 +194,10 @@ Public Class ContractTests
             f.ComboInteresttype.SelectedIndex = 1
             f.TxtLoan.Focus()
             f.TxtLoan.Value = 100000 : f.TxtInterestrate.Value = 1 : f.TxtPayment.Value = 12
+            f.TxtFirstpayday.Focus()
             f.TxtFirstpayday.DateTime = #1/31/2027#
+            f.TxtPayment.Focus()
+            Assert.Equal(31D, f.TxtPayday.Value)
             f.BtnCalmoney.PerformClick() ' tax on top
             Assert.Equal({12000D, 7840D, 119840D, 9987D}, {f.TxtInteresting.Value, f.TxtVat.Value, f.TxtTotalall.Value, f.TxtPayround.Value})
             f.ComboTaxtype.SelectedIndex = 1 ' tax included
