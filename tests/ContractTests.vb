@@ -14,8 +14,8 @@ Public Class ContractTests
               "('1100','นาย','สมชาย ใจดี','','',''),('1200','นาง','สมหญิง ใจงาม','','','')")
     End Sub
 
-    ' A hire-purchase contract of customer 1100 as the card screen saves it (no empty columns):
-    ' monthly instalments of 1000 from firstDue, unpaid.
+    ' A hire-purchase contract of customer 1100, its head complete as the card screen reads it:
+    ' unpaid monthly instalments of 1000 from firstDue, fine type as given, no tax.
     Private Shared Sub Contract(ByVal no As String, ByVal finetype As String, ByVal firstDue As Date, ByVal count As Integer)
         Query("Insert Into Arcardhead Values (?,?,'1100','นาย','สมชาย ใจดี','Y','1','2','',1,0,0,0,0,0,'2','2',?,0,0,0,'3',7,0,0,900,100,0,1000,1000,1,'1','','','','','','','','',?,?)",
               no, CheckDate(firstDue), count, finetype, CheckDate(firstDue))
@@ -34,6 +34,7 @@ Public Class ContractTests
                         End Sub)
     End Sub
 
+    ' Types a value into a box and tabs on, so the box's Leave handler runs.
     Private Shared Sub Type(ByVal box As DevExpress.XtraEditors.CalcEdit, ByVal value As Decimal, ByVal nextBox As Control)
         box.Focus()
         box.Value = value
