@@ -413,7 +413,7 @@ Public Class Frm_programlog
             mySQL = "Select * From Programlog Order By Days,Times"
             myDataAdapter = New OleDbDataAdapter(mySQL, myConn)
             myDataSet = New DataSet
-            myDataAdapter.Fill(myDataSet, "Progemlog")
+            myDataAdapter.Fill(myDataSet, "Programlog")
             ReportFile = myReportPath & "\Rep_programlog.mrt"
             With myReport
                 .ScriptLanguage = StiReportLanguageType.VB
