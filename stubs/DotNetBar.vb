@@ -33,7 +33,6 @@ Namespace DevComponents.DotNetBar
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BaseItem)
             MyBase.InsertItem(index, item)
-            item.Parent = TryCast(mOwner, BaseItem)
             item.HostControl = TryCast(mOwner, Control)
             RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
@@ -49,8 +48,6 @@ Namespace DevComponents.DotNetBar
         Public Property Image As Image
         Public Property Visible As Boolean = True
         Public Property Enabled As Boolean = True
-        Public Property BeginGroup As Boolean
-        Public Property Parent As BaseItem
         Friend Property HostControl As Control
         Public Event Click As EventHandler
 
@@ -136,7 +133,6 @@ Namespace DevComponents.DotNetBar
                     If target.Count > 0 Then target.Add(New ToolStripSeparator)
                     Fill(target, it.SubItems)
                 Else
-                    If it.BeginGroup AndAlso target.Count > 0 Then target.Add(New ToolStripSeparator)
                     Dim item As BaseItem = it
                     Dim mi As New ToolStripMenuItem(it.Text, it.Image)
                     mi.Name = it.Name

@@ -3,7 +3,7 @@
 ' written, a missing one is no error), Compile, Item and RegData keep what they get, and Show and
 ' Design open one plain window listing the template's name, the variables and each registered
 ' table's rows. A test reads them back through StiReport.LastReport (the report last made or
-' shown): ReportFile, Variables, Tables, IsCompiled, Window.
+' shown): ReportFile, Variables, Tables, Window.
 Namespace Stimulsoft.Report
     Public Enum StiReportLanguageType
         CSharp
@@ -14,7 +14,6 @@ Namespace Stimulsoft.Report
         Public Shared Property LastReport As StiReport
         Public Property ScriptLanguage As StiReportLanguageType
         Public ReadOnly Property ReportFile As String
-        Public ReadOnly Property IsCompiled As Boolean
         Public ReadOnly Property Variables As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Public ReadOnly Property Tables As New Dictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
         Public ReadOnly Property Window As Form
@@ -28,7 +27,6 @@ Namespace Stimulsoft.Report
         End Sub
 
         Public Sub Compile()
-            _IsCompiled = True
         End Sub
 
         Default Public Property Item(name As String) As Object
