@@ -4,17 +4,6 @@ Imports Stimulsoft.Report
 ' Receipts, tax invoices, deposits, services, appointments, discounts and direct mail, tried
 ' from the main window on a contract put in as Frm_arcard saves one.
 Public Class MoneyTests
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using c As New OleDb.OleDbConnection(myStrConn)
-            c.Open()
-            Dim cmd As New OleDb.OleDbCommand(sql, c)
-            For Each v As Object In values
-                cmd.Parameters.AddWithValue("?", v)
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ' Contract C001 of customer 1111 (no tax, fine type 2 at 50 an overdue instalment): three
     ' instalments of 1000, the first two overdue, the third not yet due.
     Private Shared Sub NewContract()

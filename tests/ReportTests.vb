@@ -8,13 +8,6 @@ Imports DevExpress.XtraGrid
 Public Class ReportTests
     Private Const NoData As String = "ไม่พบข้อมูลที่ต้องการรายงานโปรดตรวจสอบ ! "
 
-    Private Shared Sub Exec(ByVal sql As String)
-        Using c As New OleDb.OleDbConnection(myStrConn)
-            c.Open()
-            Call New OleDb.OleDbCommand(sql, c).ExecuteNonQuery()
-        End Using
-    End Sub
-
     ' Codes, two cars (HP-001's, sold, and one in stock), goods of each kind in stock, a buyer and a
     ' guarantor, a hire-purchase card with three instalments (the first paid), a loan card, a
     ' receipt, a cancelled receipt, a tax invoice, a deposit, a service charge and an appointment.

@@ -62,6 +62,18 @@ Public Module TestSupport
         Loop
     End Sub
 
+    ' Puts rows in the test database as a screen would have saved them.
+    Public Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
+        Using c As New OleDb.OleDbConnection(myStrConn)
+            c.Open()
+            Dim cmd As New OleDb.OleDbCommand(sql, c)
+            For Each v As Object In values
+                cmd.Parameters.AddWithValue("?", v)
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     ' Runs a query on the test database and gives its first table.
     Public Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim table As New DataTable
