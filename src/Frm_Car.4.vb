@@ -194,6 +194,7 @@ Partial Public Class Frm_car
             myConn.Close()
             mChkLoop = True
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
@@ -511,7 +512,7 @@ Partial Public Class Frm_car
                     .Connection = myConn
                     mDataReader = .ExecuteReader
                 End With
-                mDataReader.Read()
+                If mDataReader.Read() Then
 
                 Me.TxtPersonocc.Text = mDataReader("Personocc")
                 Me.TxtPersonoccname.Text = mDataReader("Personoccname")
@@ -529,6 +530,24 @@ Partial Public Class Frm_car
                 Me.TxtGivetel.Text = mDataReader("Givetel")
                 Me.TxtGiveidcard.Text = mDataReader("Giveidcard")
                 Me.TxtGiveidcardexp.Text = mDataReader("Giveidcardexp")
+                Else
+                    Me.TxtPersonocc.Text = ""
+                    Me.TxtPersonoccname.Text = ""
+                    Me.TxtOwntitle.Text = ""
+                    Me.TxtOwnname.Text = ""
+                    Me.TxtOwnaddr1.Text = ""
+                    Me.TxtOwnaddr2.Text = ""
+                    Me.TxtOwntel.Text = ""
+                    Me.TxtOwnidcard.Text = ""
+                    Me.TxtOwnicardexp.Text = ""
+                    Me.TxtGivetitle.Text = ""
+                    Me.TxtGivename.Text = ""
+                    Me.TxtGiveaddr1.Text = ""
+                    Me.TxtGiveaddr2.Text = ""
+                    Me.TxtGivetel.Text = ""
+                    Me.TxtGiveidcard.Text = ""
+                    Me.TxtGiveidcardexp.Text = ""
+                End If
 
                 mDataReader.Close()
             End If
