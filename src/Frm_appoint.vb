@@ -348,6 +348,7 @@ Public Class Frm_appoint
 
             cmd.ExecuteNonQuery()
             myTra.Commit()
+            mChkrundoc = "N"
             ' With myClearText set to "Y", the form clears after saving. Otherwise the saved
             ' values stay on screen.
             If myClearText = "Y" Then
