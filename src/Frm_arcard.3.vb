@@ -131,6 +131,7 @@ Partial Public Class Frm_arcard
             End With
 
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                mySql = ""
 
                 If Mid(ComboStgroup.Text, 1, 1) = "1" Then
                     mySql = "Update Electronic Set Arcardtype = '1',Electronic_stock = 'Y',Refproduct='" & SqlText(TxtContractno.Text) & "' "
@@ -185,7 +186,7 @@ Partial Public Class Frm_arcard
                     .CommandText = mySql
                     .Connection = myConn
                     .Transaction = myTrans
-                    .ExecuteNonQuery()
+                    If mySql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
             'Card
