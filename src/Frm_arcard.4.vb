@@ -400,7 +400,7 @@ Partial Public Class Frm_arcard
             GridViewSecure.MoveFirst()
             For I As Integer = 0 To GridViewSecure.RowCount - 1
                 ' Rows with a blank guarantor ID are not saved.
-                If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                If ("" & GridViewSecure.GetFocusedRowCellValue("SecuID")) <> "" Then
                     strsql = "INSERT INTO Arcardsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
                     strsql &= " Values (?,"
                     strsql &= "?,"
