@@ -84,6 +84,8 @@ Partial Public Class Frm_arcard
             r.Read()
             If r.HasRows Then
                 If MessageBox.Show("มีการคำนวณก่อนหน้านี้แล้ว คุณต้องการคำนวณซ้ำหรือไม่ ?", "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    r.Close()
+                    myConn.Close()
                     Exit Sub
                 End If
             End If
