@@ -377,10 +377,16 @@ Partial Public Class Frm_arcard
     End Sub
 
     Private Sub ComboInteresttype_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboInteresttype.Leave
+        Dim OldPaymentCode As String = Mid(ComboPaymenttype.Text, 1, 1)
+        Dim NewIndex As Integer = 0
         Call SetComboPaymenttype()
-        ' Selecting the first entry of the rebuilt list makes CalcFunc read a payment type that
-        ' belongs to the new interest type.
-        If ComboPaymenttype.Items.Count > 0 Then ComboPaymenttype.SelectedIndex = 0
+        ' The current payment type is kept when the rebuilt list still offers it. Otherwise the
+        ' first entry is selected, so CalcFunc reads a payment type that belongs to the new
+        ' interest type.
+        For i As Integer = 0 To ComboPaymenttype.Items.Count - 1
+            If Mid(ComboPaymenttype.Items(i).ToString, 1, 1) = OldPaymentCode Then NewIndex = i
+        Next
+        If ComboPaymenttype.Items.Count > 0 Then ComboPaymenttype.SelectedIndex = NewIndex
         Call CalcFunc(Mid(ComboInteresttype.Text, 1, 1), Mid(ComboPaymenttype.Text, 1, 1), TxtLoan.Value, TxtInterestrate.Value, TxtPayment.Value, Mid(ComboTaxtype.Text, 1, 1), TxtTaxrate.Value)
     End Sub
 
