@@ -918,14 +918,22 @@ Public Class Frm_arhistory
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
 
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ' Only the path is stored in the record, not the image. The picture is shown again from
         ' this path when the record is loaded.
         TxtPhotopath.Text = OpenFileDialog.FileName
 
         ' ✸ เอาไว้แสดงภาพ
         If TxtPhotopath.TextLength > 0 Then
-            Picture.Image = System.Drawing.Image.FromFile(TxtPhotopath.Text)
+            If Not Picture.Image Is Nothing Then
+                Picture.Image.Dispose()
+                Picture.Image = Nothing
+            End If
+            Try
+                Picture.Image = System.Drawing.Image.FromFile(TxtPhotopath.Text)
+            Catch ex As Exception
+                MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
         End If
     End Sub
 
@@ -933,11 +941,15 @@ Public Class Frm_arhistory
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
 
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         TxtMappath.Text = OpenFileDialog.FileName
 
         ' ✸ เอาไว้แสดง map
         If TxtMappath.TextLength > 0 Then
+            If Not InstallMap.Image Is Nothing Then
+                InstallMap.Image.Dispose()
+                InstallMap.Image = Nothing
+            End If
             InstallMap.Image = System.Drawing.Image.FromFile(TxtMappath.Text)
         End If
 
