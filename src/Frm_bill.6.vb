@@ -117,7 +117,7 @@ Partial Public Class Frm_bill
             Dim myCutdeposit As Decimal = 0
             Dim myRemain As Decimal = 0
             Dim mySvSataus As String = ""
-            For i = 0 To j
+            For i = 0 To j - 1
                 'collect deposit
                 myStrSql = "Select * From Depositdetail Where Contractno=? And Item=? "
                 With mySqlCmd
