@@ -82,6 +82,17 @@ Partial Public Class Frm_billtax
                 ' in TxtDocno is used as it is.
                 If myRunDoc = "Y" Then
                     If mChkrundoc = "Y" Then
+                        ' Writing the counter row first takes a write lock on it, so another save
+                        ' waits here until this transaction ends before it reads the counter.
+                        StrSql = "Update Docno Set Billtaxdocrun=Billtaxdocrun"
+                        With ComxCom
+                            .CommandType = CommandType.Text
+                            .CommandText = StrSql
+                            .Connection = myConn
+                            .Transaction = PaymentTRChk
+                            .Parameters.Clear()
+                            .ExecuteNonQuery()
+                        End With
                         StrSql = "Select * From Docno"
                         With ComxCom
                             .CommandType = CommandType.Text
@@ -305,7 +316,21 @@ Partial Public Class Frm_billtax
 
                 ' This must run before the Delete below. RecallData finds the old marks through
                 ' View_billtax, which has nothing to read once the detail rows are gone.
-                RecallData(myConn, PaymentTRChk, TxtContractno.Text, TxtDocno.Text)
+                ' The old marks belong to the contract stored on the head before this edit.
+                Dim OldContractno As String = TxtContractno.Text
+                StrSql = "Select Contractno From Billtaxhead Where Docno=? "
+                With ComxCom
+                    .CommandType = CommandType.Text
+                    .CommandText = StrSql
+                    .Connection = myConn
+                    .Transaction = PaymentTRChk
+                    .Parameters.Clear()
+                    .Parameters.AddWithValue("?", TxtDocno.Text)
+                    Dim ComxRead As OleDbDataReader = .ExecuteReader
+                    If ComxRead.Read() Then OldContractno = ComxRead("Contractno") & ""
+                    ComxRead.Close()
+                End With
+                RecallData(myConn, PaymentTRChk, OldContractno, TxtDocno.Text)
 
                 StrSql = "Update  Billtaxhead Set "
                 StrSql &= "Days='" & CheckDate(TxtDays.DateTime) & "',"
@@ -495,9 +520,8 @@ Partial Public Class Frm_billtax
         ComxReadChk.Close()
 
         MaxCont = I
-        ' The loop runs up to MaxCont inclusive. The slot at MaxCont was never filled and holds
-        ' Nothing, so it fails the "01" test and runs no update.
-        For J = 0 To MaxCont
+        ' The loop visits only the filled slots, 0 to MaxCont - 1.
+        For J = 0 To MaxCont - 1
             If xPaytype(J) = "01" Then
                 StrSqlChk = "Update Arcarddetail Set Refdoctax='' "
                 StrSqlChk = StrSqlChk & " Where Contractno=? And "
