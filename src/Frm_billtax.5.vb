@@ -23,7 +23,7 @@ Partial Public Class Frm_billtax
             If mInt = True Then
                 mItem = CDec(GridViewDetail.GetFocusedRowCellValue("Item"))
                 mItemend = CDec(GridViewDetail.GetFocusedRowCellValue("Itemend"))
-                mItemquan = mItemend - mItem
+                mItemquan = mItemend - mItem + 1
             End If
             GridViewDetail.SetFocusedRowCellValue(GridViewDetail.Columns("Itemquan"), CDec(mItemquan))
 
