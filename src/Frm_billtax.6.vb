@@ -184,7 +184,15 @@ Partial Public Class Frm_billtax
             End If
             mDr.Close()
 
-            mPayMoney = mPayRound * mItemquan
+            If Mid(GridViewDetail.GetFocusedRowCellValue("Paytype"), 1, 2) = "02" Then
+                mPayMoney = 0
+                mLoanPay = 0
+                mInterresPay = 0
+                mVatPay = 0
+                mPayDescription = "ค่าปรับ"
+            Else
+                mPayMoney = mPayRound * mItemquan
+            End If
             GridViewDetail.SetFocusedRowCellValue(GridViewDetail.Columns("Itemend"), mItemEnd)
             GridViewDetail.SetFocusedRowCellValue(GridViewDetail.Columns("Part"), mPayDescription)
             GridViewDetail.SetFocusedRowCellValue(GridViewDetail.Columns("Paymoney"), mPayMoney)
