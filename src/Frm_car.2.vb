@@ -184,6 +184,7 @@ Partial Public Class Frm_car
         Try
             ' myConn is replaced with a new connection here, so later code that reconfigures
             ' myConn works on this object.
+            If myConn IsNot Nothing Then myConn.Close()
             myConn = New OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
             myConn.Open()
