@@ -341,10 +341,11 @@ Partial Public Class Frm_car
     Private Sub BtnOpenCar_pictpath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOpenCar_pictpath.Click
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         TxtCar_pictpath.Text = OpenFileDialog.FileName
         If TxtCar_pictpath.TextLength > 0 Then
             ' Image.FromFile keeps the file open until the image is disposed.
+            ClearPicture()
             InstallMap.Image = Image.FromFile(TxtCar_pictpath.Text)
         End If
     End Sub
@@ -417,12 +418,12 @@ Partial Public Class Frm_car
                 End With
                 dtr.Read()
                 If dtr.HasRows Then
-                    Showmodel_part = dtr.Item("Car_part")
-                    Showmodel_brand = dtr.Item("Car_brand")
-                    Showmodel_color = dtr.Item("Car_color")
-                    Showmodel_modelyear = dtr.Item("Car_modelyear")
-                    Showmodel_regno = dtr.Item("Car_regno")
-                    Showmodel_carprovince = dtr.Item("Car_province")
+                    Showmodel_part = "" & dtr.Item("Car_part")
+                    Showmodel_brand = "" & dtr.Item("Car_brand")
+                    Showmodel_color = "" & dtr.Item("Car_color")
+                    Showmodel_modelyear = "" & dtr.Item("Car_modelyear")
+                    Showmodel_regno = "" & dtr.Item("Car_regno")
+                    Showmodel_carprovince = "" & dtr.Item("Car_province")
                     myFileRPT = myReportPath & "\Rep_caraccs.mrt"
                     mystrsql = "Select * From Caraccs Where Car_machineno=?"
                     myTableName = "Caraccs"
@@ -456,12 +457,12 @@ Partial Public Class Frm_car
                 End With
                 dtr.Read()
                 If dtr.HasRows Then
-                    Showmodel_part = dtr.Item("Car_part")
-                    Showmodel_brand = dtr.Item("Car_brand")
-                    Showmodel_color = dtr.Item("Car_color")
-                    Showmodel_modelyear = dtr.Item("Car_modelyear")
-                    Showmodel_regno = dtr.Item("Car_regno")
-                    Showmodel_carprovince = dtr.Item("Car_province")
+                    Showmodel_part = "" & dtr.Item("Car_part")
+                    Showmodel_brand = "" & dtr.Item("Car_brand")
+                    Showmodel_color = "" & dtr.Item("Car_color")
+                    Showmodel_modelyear = "" & dtr.Item("Car_modelyear")
+                    Showmodel_regno = "" & dtr.Item("Car_regno")
+                    Showmodel_carprovince = "" & dtr.Item("Car_province")
                     myFileRPT = myReportPath & "\Rep_CarOwn.mrt"
                     mystrsql = "Select * From CarOwn Where Car_machineno=?"
                     myTableName = "CarOwn"
