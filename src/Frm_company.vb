@@ -217,10 +217,11 @@ Public Class Frm_company
                 myTrans.Rollback()
             Catch
             End Try
+            Exit Sub
         Finally
             myConn.Close()
         End Try
-        ' This runs after a failed save too, so the form closes either way.
+        ' This runs only after a successful save, so the form stays open when a save fails.
         Close()
     End Sub
 
