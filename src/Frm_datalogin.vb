@@ -5,8 +5,9 @@ Public Class Frm_datalogin
     Private Sub BtnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOpen.Click
         OpenFileDialog.Filter = "Access data files (*.mdb)|*.mdb|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtAccData.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then
+            TxtAccData.Text = OpenFileDialog.FileName
+        End If
     End Sub
 
     Private Sub BtnConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnConnect.Click
@@ -27,10 +28,10 @@ Public Class Frm_datalogin
                 End If
             Next
             If tmp = 0 Then
-                myStrConn = "Data Source=" & TxtServerName.Text & ";Initial Catalog=" & TxtDBName.Text & ";"
+                myStrConn = "Provider=SQLOLEDB;Data Source=" & TxtServerName.Text & ";Initial Catalog=" & TxtDBName.Text & ";"
                 myStrConn = myStrConn & "Persist Security Info=True;User ID=" & TxtUsername.Text & ";Password=" & TxtPassword.Text
             Else
-                myStrConn = "Data Source=" & TxtServerName.Text & ",1433;Network Library=DBMSSOCN;"
+                myStrConn = "Provider=SQLOLEDB;Data Source=" & TxtServerName.Text & ",1433;Network Library=DBMSSOCN;"
                 myStrConn = myStrConn & "Initial Catalog=" & TxtDBName.Text & ";User ID=" & TxtUsername.Text & ";Password=" & TxtPassword.Text & ";"
             End If
         End If
