@@ -174,8 +174,8 @@ Public Class Frm_deposit
 
       Try
          ' Replaces the shared connection object. Later routines reuse the new one.
-         myConn = New OleDb.OleDbConnection(myStrConn)
          If myConn.State = ConnectionState.Open Then myConn.Close()
+         myConn = New OleDb.OleDbConnection(myStrConn)
          myConn.Open()
 
          strSql = "Select * From Depositdetail  Where Contractno='Blank'"
@@ -852,6 +852,7 @@ Public Class Frm_deposit
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            mChkLoop = True
             myConn.Close()
         End Try
     End Sub
