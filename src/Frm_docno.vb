@@ -235,6 +235,7 @@ Public Class Frm_docno
                     myConn.Close()
                 End If
             End With
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
