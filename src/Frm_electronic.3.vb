@@ -578,11 +578,11 @@ Partial Public Class Frm_electronic
     Private Sub BtnOpenMappath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOpenElectronic_pictpath.Click
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        ' The dialog result is not checked: on Cancel the path box takes whatever FileName already
-        ' held, and an empty one skips loading.
-        OpenFileDialog.ShowDialog()
+        ' On Cancel the path box and picture are left as they were; an empty name skips loading.
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         TxtElectronic_pictpath.Text = OpenFileDialog.FileName
         If TxtElectronic_pictpath.TextLength > 0 Then
+            Call ClearPicture()
             InstallMap.Image = System.Drawing.Image.FromFile(TxtElectronic_pictpath.Text)
         End If
     End Sub
