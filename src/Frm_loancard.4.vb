@@ -385,7 +385,7 @@ Partial Public Class Frm_loancard
             GridViewSecure.MoveFirst()
             For i As Integer = 0 To GridViewSecure.RowCount - 1
                 ' Guarantor rows with an empty SecuID are not saved.
-                If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                If Convert.ToString(GridViewSecure.GetFocusedRowCellValue("SecuID")) <> "" Then
                     mSql = "INSERT INTO Loancardsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
                     mSql = mSql & " Values (?,"
                     mSql = mSql & "?,"
