@@ -110,6 +110,7 @@ Partial Public Class Frm_loancard
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            mChkLoop = True
             myConn.Close()
         End Try
     End Sub
