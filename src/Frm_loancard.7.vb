@@ -34,7 +34,7 @@ Partial Public Class Frm_loancard
         '#############################################################
         ' ติดตั้ง ระบบนับวันอัตโนมัติ ###################################
         ' DISPLAY# Column and values for the currently focused cell.
-        If e.Column.Name = "Daypay" Then
+        If e.Column.Name = "Daypay" AndAlso Not GridViewCard.IsFirstRow Then
             Chkdate = CType(e.Value, Date)
             ' DISPLAY# Column and value for the focused row's cell.
             GridViewCard.MovePrev()
@@ -54,7 +54,7 @@ Partial Public Class Frm_loancard
             Totalmonth = e.Value
             ' The first row has no earlier row to carry principal and interest from, so it gets no
             ' computed interest.
-            If GridViewCard.RowCount > 1 Then 'นับเพื่อเลื่อนที่
+            If GridViewCard.RowCount > 1 AndAlso Not GridViewCard.IsFirstRow Then 'นับเพื่อเลื่อนที่
                 GridViewCard.MovePrev()
                 ' Outstanding interest and principal are carried forward from the previous row.
                 Interest_rem = CType(GridViewCard.GetFocusedRowCellValue("Interest_remain"), Decimal) 'ค่าดอกเบี้ยจากแถวแรก
@@ -79,11 +79,10 @@ Partial Public Class Frm_loancard
 
                 'ค่าเงินรับ
                 If IsDBNull(GridViewCard.GetFocusedRowCellValue("Loan_pay")) = False Then
-                    ' An empty Loan_pay sets the remaining principal to zero, not to the carried
-                    ' amount.
+                    ' An empty Loan_pay keeps the carried remaining principal.
                     Loan_true = CType(Loan_remain - GridViewCard.GetFocusedRowCellValue("Loan_pay"), Decimal)
                 Else
-                    Loan_true = 0
+                    Loan_true = Loan_remain
                 End If
 
                 'ค่าดอกเบี้ยรับ
@@ -264,6 +263,8 @@ Partial Public Class Frm_loancard
         ' HasRows is True when the contract has any detail row, whatever Read returned.
         If Rs.HasRows Then
             If MessageBox.Show("มีการคำนวณก่อนหน้านี้แล้ว คุณต้องการคำนวณซ้ำหรือไม่ ?", "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                Rs.Close()
+                myConn.Close()
                 Exit Sub
             End If
         End If

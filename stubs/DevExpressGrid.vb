@@ -606,6 +606,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             MoveTo(0)
         End Sub
 
+        Public ReadOnly Property IsFirstRow As Boolean
+            Get
+                Return mFocused = 0
+            End Get
+        End Property
+
         Public Sub MoveNext()
             MoveTo(If(mFocused < 0, 0, mFocused + 1))
         End Sub
