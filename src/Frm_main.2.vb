@@ -130,13 +130,13 @@ Partial Public Class Frm_main
                 If myDotcount = 0 Then
                     ' A named server uses plain Data Source and Initial Catalog with Persist
                     ' Security Info=True.
-                    myStrConn = "Data Source=" & myServername & ";Initial Catalog=" & myDatabasename & ";"
+                    myStrConn = "Provider=SQLOLEDB;Data Source=" & myServername & ";Initial Catalog=" & myDatabasename & ";"
                     myStrConn = myStrConn & "Persist Security Info=True;User ID=" & myUsername & ";Password=" & myPassword
                 Else
                     ' A numeric address forces TCP port 1433 and the DBMSSOCN network library. The
-                    ' result is "Data Source=<server>,1433;Network Library=DBMSSOCN;Initial
-                    ' Catalog=...".
-                    myStrConn = "Data Source=" & myServername & ",1433;Network Library=DBMSSOCN;"
+                    ' result is "Provider=SQLOLEDB;Data Source=<server>,1433;Network
+                    ' Library=DBMSSOCN;Initial Catalog=...".
+                    myStrConn = "Provider=SQLOLEDB;Data Source=" & myServername & ",1433;Network Library=DBMSSOCN;"
                     myStrConn = myStrConn & "Initial Catalog=" & myDatabasename & ";User ID=" & myUsername & ";Password=" & myPassword & ";"
                 End If
             End If
