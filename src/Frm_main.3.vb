@@ -441,8 +441,8 @@ Partial Public Class Frm_main
         If OpenPermission("Frm_repbilltax") Then
             If CheckForm("Frm_repbilltax") = False Then
                 Dim Frm As New Frm_repbilltax
-                Frm_repbilltax.MdiParent = Me
-                Frm_repbilltax.Show()
+                Frm.MdiParent = Me
+                Frm.Show()
             End If
         End If
     End Sub
