@@ -679,6 +679,7 @@ Partial Public Class Frm_other
         TxtOther_pictpath.Text = (OpenFileDialog.FileName)
 
         If TxtOther_pictpath.TextLength > 0 Then
+            ClearPicture()
             InstallMap.Image = System.Drawing.Image.FromFile(TxtOther_pictpath.Text)
         End If
     End Sub
