@@ -145,8 +145,9 @@ Public Class Frm_permission
             myDr.Read()
             If myDr.HasRows Then
                 GridView.SetFocusedRowCellValue(GridView.Columns("Formtext"), myDr("Formtext"))
-                myConn.Close()
             End If
+            myDr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -220,6 +221,8 @@ Public Class Frm_permission
                 myDr.Read()
                 If myDr.HasRows Then
                     TxtUsercode.Text = CStr(myDr("Personcode"))
+                    myDr.Close()
+                    myConn.Close()
                     SetTemp()
                 End If
                 myConn.Close()
