@@ -513,6 +513,7 @@ Public Class Frm_printcontract
     Private Sub DesignReport()
         ' Opens the template designer modally at a fixed screen position, and this form waits
         ' until it closes.
+        If Not mCandesign Then Exit Sub
         Dim ShowRecord As New Frm_printdesigncontract
         ShowRecord.Location = New Point(159, 101)
         ShowRecord.ShowDialog(Me)
