@@ -195,6 +195,7 @@ Public Class Frm_reduce
             myTrans.Commit()
 
             ' A reload reads the table back from the database, sorted by Item.
+            myConn.Close()
             If myClearText = "Y" Then ClearText()
 
         Catch ex As Exception
