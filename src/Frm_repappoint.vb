@@ -250,6 +250,8 @@ Public Class Frm_repappoint
 
             End If
 
+            myConn.Close()
+
            
 
         Catch ex As Exception
