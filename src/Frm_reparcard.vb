@@ -89,6 +89,10 @@ Public Class Frm_reparcard
         Label2.Text = "ถึงวันที่"
         Label1.Visible = True
         Label2.Visible = True
+        Label3.Visible = True
+        Label4.Visible = True
+        Label3.Text = "นำส่งภาษี"
+        Label4.Text = "สถานะการ์ด"
         BtnSeek1.Visible = False
         BtnSeek2.Visible = False
         Txtdaybegin.Visible = True
@@ -866,6 +870,8 @@ Public Class Frm_reparcard
         ComboCardstatus.Location = New Point(136, 48)
         Label3.Location = New Point(32, 26)
         Label4.Location = New Point(32, 52)
+        Label3.Text = "นำส่งภาษี"
+        Label4.Text = "สถานะการ์ด"
     End Sub
 
     ''' <summary>
