@@ -64,6 +64,7 @@ Public Class Frm_reparcardanalysis
         ' The year number is turned into text implicitly. PrintData accepts either calendar for
         ' this value.
         TxtYear.Text = Year(Date.Now.Date)
+        Label1.Text = "ประจำปี"
         Label1.Visible = True
         Txtdaybegin.Visible = False
         Txtdaybegin.DateTime = Date.Now
