@@ -229,6 +229,7 @@ Public Class Frm_reparcardremain
                 ReDim mContractnos(10000)
                 i = 0
                 Do While OleDbDataReader.Read
+                    If i > UBound(mContractnos) Then ReDim Preserve mContractnos(i * 2)
                     mContractnos(i) = OleDbDataReader.Item("Contractno")
                     i = i + 1
                 Loop
