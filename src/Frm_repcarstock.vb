@@ -409,7 +409,7 @@ Public Class Frm_repcarstock
                     ' other value reads Loancardhead. Either way Arnames is Artitle, a space and
                     ' Arname, so title "A" and name "B" give "A B". No matching contract gives an
                     ' empty string.
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -744,11 +744,10 @@ Public Class Frm_repcarstock
                 myConn.Close()
             End If
 
-            ' This lookup runs for every report, before the RadioButton5 test. ShowData1 only
-            ' writes fields when RadioButton4 or RadioButton5 is checked. With a non-empty
-            ' Txtcode3 it still closes and reopens myConn whichever report is chosen.
-            If Txtcode3.Text = "" Then LabelDes1.Text = "" Else ShowData1(Txtcode3.Text)
             If RadioButton5.Checked = True Then '// เลขทะเบียน
+                ' This lookup runs only for the plate report. With a non-empty Txtcode3 it
+                ' closes and reopens myConn, and the reopen below follows it.
+                If Txtcode3.Text = "" Then LabelDes1.Text = "" Else ShowData1(Txtcode3.Text)
                 myReportPath = myModule.myReportPath & "\Rep_carstockbyregno.mrt"
 
                 With myConn
