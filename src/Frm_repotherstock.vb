@@ -136,7 +136,7 @@ Public Class Frm_repotherstock
                 mReader.Read()
                 If mReader.HasRows = True Then
                     TxtCodebegin.Text = mReader.Item("Other_code")
-                    If mReader.Item("Other_part") <> "" Then
+                    If mReader.Item("Other_part") & "" <> "" Then
                         LabelDes.Text = mReader.Item("Other_part")
                     Else
                         LabelDes.Text = ""
@@ -285,7 +285,7 @@ Public Class Frm_repotherstock
                     ' ARCardtype "1" takes the name from Arcardhead. Any other value, including an
                     ' empty one, uses Loancardhead. In both cases Arnames becomes "Artitle
                     ' Arname", or "" when the contract is not found.
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If GridView.GetFocusedRowCellValue("ARCardtype") & "" = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With mCommand
@@ -417,7 +417,7 @@ Public Class Frm_repotherstock
                     mRow1("Otherdes5") = GridView.GetFocusedRowCellValue("Otherdes5")
                     mRow1("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     mRow1("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If GridView.GetFocusedRowCellValue("ARCardtype") & "" = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With mCommand
@@ -542,7 +542,7 @@ Public Class Frm_repotherstock
                     mRow2("Otherdes5") = GridView.GetFocusedRowCellValue("Otherdes5")
                     mRow2("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     mRow2("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If GridView.GetFocusedRowCellValue("ARCardtype") & "" = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With mCommand
