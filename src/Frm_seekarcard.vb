@@ -56,11 +56,17 @@ Public Class Frm_seekarcard
         Dim objMyAdapter As OleDbDataAdapter
         Dim Arcardhead As DataSet
 
-        With myConn
-            If .State = 1 Then .Close()
-            .ConnectionString = myStrConn
-            .Open()
-        End With
+        Try
+            With myConn
+                If .State = 1 Then .Close()
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+        Catch ex As Exception
+            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
+            Exit Sub
+        End Try
 
         If RadioButton1.Checked = True Then
             StrSql = "Select * From Arcardhead Where Arname Like ? "
