@@ -126,9 +126,11 @@ Public Class Frm_seekarhistory
         'เคลียร์ข้อความ
         Me.TxtSeek.Visible = True
         Me.TxtSeek.Text = ""
-        ' Changing the index raises SelectedIndexChanged, which runs SeekData. On first load the
-        ' index moves from -1 to 0, so a search runs here.
+        ' Changing the index raises SelectedIndexChanged, which runs SeekData, so the handler is
+        ' detached while the index is reset and no search runs here.
+        RemoveHandler ComboArlevel.SelectedIndexChanged, AddressOf ComboArlevel_SelectedIndexChanged
         Me.ComboArlevel.SelectedIndex = 0
+        AddHandler ComboArlevel.SelectedIndexChanged, AddressOf ComboArlevel_SelectedIndexChanged
         Me.ComboArlevel.Visible = False
         Me.RadioButton1.Checked = True
         Me.RadioButton1.Focus()
