@@ -49,11 +49,17 @@ Public Class Frm_seekbilltax
       Dim myDataSet As DataSet
       Dim myCommand As New OleDbCommand
       '--------------------------------------------------------------
-      With myConn
-         If .State = ConnectionState.Open Then .Close()
-         .ConnectionString = myStrConn
-         .Open()
-      End With
+      Try
+         With myConn
+            If .State = ConnectionState.Open Then .Close()
+            .ConnectionString = myStrConn
+            .Open()
+         End With
+      Catch ex As Exception
+         MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+         myConn.Close()
+         Exit Sub
+      End Try
       '---------------------------------------------------
       If RadioButton1.Checked = True Then
          ' Between includes both ends, so picking the same begin and end day lists that one day's
