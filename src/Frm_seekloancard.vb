@@ -51,11 +51,6 @@ Public Class Frm_seekloancard
     Private Sub SeekData()
         Dim mysql As String = ""
         Dim oCmd As New OleDb.OleDbCommand ' ประกาศตัวแปร Command 
-        With myConn
-            If (.State = ConnectionState.Open) Then .Close()
-            .ConnectionString = myStrConn
-            .Open()
-        End With
 
         ' The radio buttons share one GroupBox, so exactly one branch sets mysql.
         If RadioButton1.Checked = True Then
