@@ -56,6 +56,7 @@ Public Class Frm_seekservice
         Dim AdapterB As OleDbDataAdapter  'ประกาศ Adapter
         Dim myDataSet As DataSet     'ประกาศตัวแปร myDataSet
 
+        Try
         If myConn.State = ConnectionState.Open Then myConn.Close()
         myConn.ConnectionString = myStrConn
         ' myConn is shared, and its ConnectionString can only be set while it is closed, so any
@@ -95,7 +96,6 @@ Public Class Frm_seekservice
         End If
 
 
-        Try
             'เปิดการเชื่อมต่อฐานข้อมูล
             If myConn.State = ConnectionState.Open Then myConn.Close()
             myConn.ConnectionString = myStrConn
