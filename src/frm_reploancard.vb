@@ -210,6 +210,9 @@ Public Class Frm_reploancard
                 Dim i As Integer
                 i = 0
                 While myDr.Read()
+                    If i >= UBound(aHpcontract) Then
+                        ReDim Preserve aHpcontract(i * 2 + 1), aInterest(i * 2 + 1), aHpitem(i * 2 + 1), aLoan_pay(i * 2 + 1), aInterest_pay(i * 2 + 1), aSumInterest_remain(i * 2 + 1)
+                    End If
                     aHpcontract(i) = myDr("Contractno")
                     aHpitem(i) = myDr("Maxitem")
                     aInterest(i) = myDr("Interests")
@@ -315,8 +318,8 @@ Public Class Frm_reploancard
                 mySh = "Select  Contractno,Max(Item) As Maxitem "
                 mySh = mySh & "  From Loancarddetail  "
                 mySh = mySh & " Where  Loan_pay <>0 "
-                mySh = mySh & " Group By Contractno "
-                mySh = mySh & " Order By Contractno"
+                mySh = mySh & " Group By Contractno,Item "
+                mySh = mySh & " Order By Contractno,Item"
 
                 Dim myDr As OleDbDataReader
                 With aCmd
@@ -335,6 +338,9 @@ Public Class Frm_reploancard
                 Dim i As Integer
                 i = 0
                 While myDr.Read()
+                    If i >= UBound(aHpcontract) Then
+                        ReDim Preserve aHpcontract(i * 2 + 1), aHpitem(i * 2 + 1)
+                    End If
                     aHpcontract(i) = myDr("Contractno")
                     aHpitem(i) = myDr("Maxitem")
                     i = i + 1
