@@ -93,8 +93,9 @@ Module myModule
             myReader.Read()
             If myReader.HasRows Then
                 OpenPermission = myReader("Canopen")
-                myConn.Close()
             End If
+            myReader.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -971,10 +972,10 @@ Module myModule
             match = True
             For j As Integer = 0 To Columns.Length - 1
                 TemplateValue = View.GetRowCellValue(i, Columns(j))
-                If Not TemplateValue.Equals(Values(j)) Then
+                If Not Object.Equals(TemplateValue, Values(j)) Then
                     match = False
                 End If
-                currentColStr = Trim(CStr(View.GetRowCellValue(i, Columns(j))))
+                currentColStr = Trim(Convert.ToString(View.GetRowCellValue(i, Columns(j))))
                 If currentColStr.Length = 0 Then
                     match = False
                 End If
