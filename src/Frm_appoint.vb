@@ -256,6 +256,17 @@ Public Class Frm_appoint
                 ' the saved number comes from the counter as it stands inside this transaction.
                 If mChkrundoc = "Y" Then
 
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    strSql = "Update Docno Set Appointdocrun=Appointdocrun"
+                    With cmd
+                        .CommandType = CommandType.Text
+                        .CommandText = strSql
+                        .Connection = myConn
+                        .Transaction = myTra
+                        .Parameters.Clear()
+                        .ExecuteNonQuery()
+                    End With
                     strSql = "Select * From Docno"
                     With cmd
                         .CommandType = CommandType.Text

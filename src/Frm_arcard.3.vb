@@ -46,6 +46,16 @@ Partial Public Class Frm_arcard
             If myRunDoc = "Y" Then
 
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    mySql = "Update Docno Set Arcarddocrun=Arcarddocrun"
+                    With myComm
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTrans
+                        .ExecuteNonQuery()
+                    End With
                     mySql = "Select * From Docno"
                     With myComm
                         .CommandType = CommandType.Text

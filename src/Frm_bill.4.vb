@@ -112,6 +112,17 @@ Partial Public Class Frm_bill
             If myRunDoc = "Y" Then
 
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    Sql = "Update Docno Set Refnodocrun=Refnodocrun"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = Sql
+                        .Connection = myConn
+                        .Transaction = myTrans
+                        .Parameters.Clear()
+                        .ExecuteNonQuery()
+                    End With
                     Sql = "Select * From Docno"
                     With myCmd
                         .Parameters.Clear()

@@ -261,6 +261,16 @@ Partial Public Class Frm_loancard
 
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    mSql = "Update Docno Set Loancarddocrun=Loancarddocrun"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mSql
+                        .Connection = myConn
+                        .Transaction = Trx
+                        .ExecuteNonQuery()
+                    End With
                     mSql = "Select * From Docno"
 
                     With myCmd

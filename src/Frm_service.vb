@@ -279,6 +279,16 @@ Public Class Frm_service
             ' Servicedocref & RunDigit(42) and stores 42.
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    mySql = "Update Docno Set Servicedocrun=Servicedocrun"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTrans
+                        .ExecuteNonQuery()
+                    End With
                     mySql = "Select * From Docno"
                     With myCmd
                         .CommandType = CommandType.Text
