@@ -297,6 +297,7 @@ Partial Public Class Frm_arcard
             '-----------------------------------------------------------------------------
             SaveLog("A", myTrans)
             myTrans.Commit()
+            mChkrundoc = "N"
             '-----------------------------------------------------------------------------
             If myClearText = "Y" Then ClearText()
 

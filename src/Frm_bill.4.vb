@@ -593,6 +593,7 @@ Partial Public Class Frm_bill
             SaveLog("A", myTrans)
 
             myTrans.Commit()
+            mChkrundoc = "N"
 
             ' The form is cleared only after a successful commit.
             If myClearText = "Y" Then ClearText()

@@ -253,6 +253,7 @@ Partial Public Class Frm_billtax
                 SaveLog("A", PaymentTRChk)
 
                 PaymentTRChk.Commit()
+                mChkrundoc = "N"
                 ' ClearText runs only after a successful Commit, so a failed save leaves the
                 ' entries on screen.
                 If myClearText = "Y" Then

@@ -515,6 +515,7 @@ Partial Public Class Frm_loancard
             '-----------------------------------------------------------------------------
             SaveLog("A", Trx)
             Trx.Commit()
+            mChkrundoc = "N"
             ' When the form is not cleared, the saved number stays in the box, and the next save
             ' finds the row and goes to EditData.
             If myClearText = "Y" Then ClearText()

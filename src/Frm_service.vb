@@ -377,6 +377,7 @@ Public Class Frm_service
             GridViewDetail.MoveFirst()
             SaveLog("A", myTrans)
             myTrans.Commit()
+            mChkrundoc = "N"
             If myClearText = "Y" Then ClearText()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
