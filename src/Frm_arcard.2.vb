@@ -199,6 +199,7 @@ Partial Public Class Frm_arcard
         Try
             ' A new connection object replaces the shared myConn, and every method that runs after
             ' ClearText uses this object.
+            If myConn.State = ConnectionState.Open Then myConn.Close()
             myConn = New OleDb.OleDbConnection(myStrConn)
 
             With myConn

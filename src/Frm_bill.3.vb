@@ -6,8 +6,8 @@ Partial Public Class Frm_bill
     Private Sub SetTemp()
         Try
 
-            myConn = New OleDb.OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDb.OleDbConnection(myStrConn)
             myConn.Open()
 
 

@@ -150,8 +150,8 @@ Partial Public Class Frm_billtax
 
     Private Sub SetTemp()
         Try
-            myConn = New OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDbConnection(myStrConn)
 
             myConn.Open()
             ' This loads the Billtaxdetail rows whose Docno is 'Blank', which gives the grid the

@@ -114,8 +114,8 @@ Public Class Frm_directmail
         Dim mysql As String
 
         Try
-            myConn = New OleDb.OleDbConnection(myStrConn)
             If myConn.State = 1 Then myConn.Close()
+            myConn = New OleDb.OleDbConnection(myStrConn)
             myConn.Open()
             ' This query is used to give the grid the columns of Directmaildetail. The 21 blank
             ' rows below then give the user empty lines to type into.

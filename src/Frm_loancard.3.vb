@@ -105,8 +105,8 @@ Partial Public Class Frm_loancard
         Dim mSql As String
 
         Try
-            myConn = New OleDb.OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDb.OleDbConnection(myStrConn)
             myConn.Open()
 
             ' Selecting the contract number 'Blank' is meant to return no rows, which yields empty

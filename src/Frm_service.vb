@@ -149,8 +149,8 @@ Public Class Frm_service
         Dim mySql As String
         Dim myDs As DataSet
         Try
-            myConn = New OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDbConnection(myStrConn)
             myConn.Open()
             ' Fetches Servicedetail rows for the document number Blank so the grid is bound to the
             ' table's columns before the blank rows are added. This assigns a new OleDbConnection
