@@ -673,9 +673,9 @@ Partial Public Class Frm_other
     Private Sub BtnOpenMappath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOpenElectronic_pictpath.Click
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        ' The dialog result is not checked, so FileName is copied whichever button closed the
-        ' dialog. An empty name skips loading below.
+        ' On Cancel the path box and picture are left as they were. An empty name skips loading
+        ' below.
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         TxtOther_pictpath.Text = (OpenFileDialog.FileName)
 
         If TxtOther_pictpath.TextLength > 0 Then

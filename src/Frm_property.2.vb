@@ -340,12 +340,12 @@ Partial Public Class Frm_property
         ' FilterIndex is 1-based, so 1 selects the Jpg filter.
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        ' The dialog result is not checked. Whatever FileName holds afterwards is copied into the
-        ' path field.
-        OpenFileDialog.ShowDialog()
+        ' On Cancel the path field and picture are left as they were.
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         TxtProperty_pictpath.Text = OpenFileDialog.FileName
         If TxtProperty_pictpath.TextLength > 0 Then
+            ClearPicture()
             InstallMap.Image = System.Drawing.Image.FromFile(TxtProperty_pictpath.Text)
         End If
     End Sub
