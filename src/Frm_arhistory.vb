@@ -950,7 +950,11 @@ Public Class Frm_arhistory
                 InstallMap.Image.Dispose()
                 InstallMap.Image = Nothing
             End If
-            InstallMap.Image = System.Drawing.Image.FromFile(TxtMappath.Text)
+            Try
+                InstallMap.Image = System.Drawing.Image.FromFile(TxtMappath.Text)
+            Catch ex As Exception
+                MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
         End If
 
     End Sub

@@ -346,7 +346,11 @@ Partial Public Class Frm_car
         If TxtCar_pictpath.TextLength > 0 Then
             ' Image.FromFile keeps the file open until the image is disposed.
             ClearPicture()
-            InstallMap.Image = Image.FromFile(TxtCar_pictpath.Text)
+            Try
+                InstallMap.Image = Image.FromFile(TxtCar_pictpath.Text)
+            Catch ex As Exception
+                MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
         End If
     End Sub
     ''' <summary>

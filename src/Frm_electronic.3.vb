@@ -583,7 +583,11 @@ Partial Public Class Frm_electronic
         TxtElectronic_pictpath.Text = OpenFileDialog.FileName
         If TxtElectronic_pictpath.TextLength > 0 Then
             Call ClearPicture()
-            InstallMap.Image = System.Drawing.Image.FromFile(TxtElectronic_pictpath.Text)
+            Try
+                InstallMap.Image = System.Drawing.Image.FromFile(TxtElectronic_pictpath.Text)
+            Catch ex As Exception
+                MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
         End If
     End Sub
     ''' <summary>

@@ -680,7 +680,11 @@ Partial Public Class Frm_other
 
         If TxtOther_pictpath.TextLength > 0 Then
             ClearPicture()
-            InstallMap.Image = System.Drawing.Image.FromFile(TxtOther_pictpath.Text)
+            Try
+                InstallMap.Image = System.Drawing.Image.FromFile(TxtOther_pictpath.Text)
+            Catch ex As Exception
+                MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
         End If
     End Sub
 
