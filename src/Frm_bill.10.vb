@@ -206,7 +206,13 @@ Partial Public Class Frm_bill
                 .Close()
             End With
 
-            If mMode = "Add" Then
+            If Mid(GridViewDetail.GetFocusedRowCellValue("Paytype"), 1, 2) = "02" Then
+                mPay = 0
+                mLoan_pay = 0
+                mInterres_pay = 0
+                mVat_pay = 0
+                mPartdesc = "ค่าปรับ"
+            ElseIf mMode = "Add" Then
                 mPay = CalcPaymoney(myConn, TxtContractno.Text, mDate, "N")
             Else
                 mPay = mPayround * mItemquan
