@@ -91,7 +91,7 @@ Partial Public Class Frm_loancard
                     ' interest paid in this row.
                     Interest_addpay = CType((Interest_taday + Interest_rem) - GridViewCard.GetFocusedRowCellValue("Interest_pay"), Decimal)
                 Else
-                    Interest_addpay = 0
+                    Interest_addpay = Interest_taday + Interest_rem
                 End If
 
                 ' Each SetFocusedRowCellValue raises CellValueChanged again and runs the branch
