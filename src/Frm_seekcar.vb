@@ -131,9 +131,11 @@ Public Class Frm_seekcar
     Private Sub ClearText()
         TxtSeek.Visible = True
         TxtSeek.Text = ""
-        ' Setting index 0 raises SelectedIndexChanged whenever the index was not already 0, which
-        ' runs SeekData.
+        ' Changing the index raises SelectedIndexChanged, which runs SeekData, so the handler is
+        ' detached while the index is reset and no search runs here.
+        RemoveHandler ComboCar_stock.SelectedIndexChanged, AddressOf ComboCar_stock_SelectedIndexChanged
         ComboCar_stock.SelectedIndex = 0
+        AddHandler ComboCar_stock.SelectedIndexChanged, AddressOf ComboCar_stock_SelectedIndexChanged
         RadioButton1.Checked = True
         RadioButton1.Focus()
     End Sub

@@ -97,9 +97,11 @@ Public Class Frm_seekelectronic
     Private Sub ClearText()
         TxtSeek.Visible = True
         TxtSeek.Text = ""
-        ' Changing the index raises SelectedIndexChanged, which runs SeekData, so clearing (and
-        ' loading the form) can trigger a search.
+        ' Changing the index raises SelectedIndexChanged, which runs SeekData, so the handler is
+        ' detached while the index is reset and no search runs here.
+        RemoveHandler ComboElectronic_stock.SelectedIndexChanged, AddressOf ComboElectronic_stock_SelectedIndexChanged
         ComboElectronic_stock.SelectedIndex = 0
+        AddHandler ComboElectronic_stock.SelectedIndexChanged, AddressOf ComboElectronic_stock_SelectedIndexChanged
         RadioButton1.Checked = True
         RadioButton1.Focus()
     End Sub

@@ -109,9 +109,11 @@ Ending:
     Private Sub ClearText()
         TxtSeek.Visible = True
         TxtSeek.Text = ""
-        ' SelectedIndexChanged fires whenever the index actually changes, for example from -1 on
-        ' first load, and so runs SeekData with the search text already blank.
+        ' Changing the index raises SelectedIndexChanged, which runs SeekData, so the handler is
+        ' detached while the index is reset and no search runs here.
+        RemoveHandler ComboOther_stock.SelectedIndexChanged, AddressOf ComboOther_stock_SelectedIndexChanged
         ComboOther_stock.SelectedIndex = 0
+        AddHandler ComboOther_stock.SelectedIndexChanged, AddressOf ComboOther_stock_SelectedIndexChanged
         RadioButton1.Checked = True
         RadioButton1.Focus()
     End Sub

@@ -103,8 +103,11 @@ Public Class Frm_seekproperty
     Private Sub ClearText()
         TxtSeek.Visible = True
         TxtSeek.Text = ""
-        ' Changing the index raises SelectedIndexChanged, which runs SeekData.
+        ' Changing the index raises SelectedIndexChanged, which runs SeekData, so the handler is
+        ' detached while the index is reset and no search runs here.
+        RemoveHandler ComboProperty_stock.SelectedIndexChanged, AddressOf ComboProperty_stock_SelectedIndexChanged
         ComboProperty_stock.SelectedIndex = 0
+        AddHandler ComboProperty_stock.SelectedIndexChanged, AddressOf ComboProperty_stock_SelectedIndexChanged
         RadioButton1.Checked = True
         RadioButton1.Focus()
     End Sub
