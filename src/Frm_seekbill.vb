@@ -47,9 +47,6 @@ Public Class Frm_seekbill
     Private Sub SeekData()
         Dim strSQL As String = ""
         Dim myCommand As New OleDb.OleDbCommand
-        If myConn.State = ConnectionState.Open Then myConn.Close()
-        myConn.ConnectionString = myStrConn
-        myConn.Open()
 
         If RadioButton1.Checked = True Then
             ' Dates go into the SQL text through SeekDate rather than as parameters, so this mode
