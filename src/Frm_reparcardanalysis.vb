@@ -156,9 +156,8 @@ Public Class Frm_reparcardanalysis
         '-----------------------------------------------
         Dim mVifirst As Integer
         Dim mVitotal As Integer
-        ' Holds contract numbers for reports 2, 4 and 5. Its indexes run from 0 to 10000, so it
-        ' holds 10001 entries. One more contract raises an exception that the Catch below turns
-        ' into a message, and no report is shown.
+        ' Holds contract numbers for reports 2, 4 and 5. It starts with 10001 entries and grows
+        ' when more contracts are read.
         Dim mContractno(10000) As String
         Dim mCountstatus As Integer
 
@@ -314,6 +313,7 @@ Public Class Frm_reparcardanalysis
                         mVifirst = 0
 
                         Do While mReader.Read = True
+                            If mVifirst > UBound(mContractno) Then ReDim Preserve mContractno(mVifirst * 2)
                             mContractno(mVifirst) = mReader.Item("Contractno")
                             mVifirst = mVifirst + 1
                         Loop
@@ -651,6 +651,7 @@ Public Class Frm_reparcardanalysis
                 mReadloancode = 0
 
                 Do While mReader.Read = True
+                    If mReadloancode > UBound(mContractno) Then ReDim Preserve mContractno(mReadloancode * 2)
                     mContractno(mReadloancode) = mReader.Item("Contractno")
                     mReadloancode = mReadloancode + 1
                 Loop
@@ -760,6 +761,7 @@ Public Class Frm_reparcardanalysis
                 mReadloancode = 0
 
                 Do While mReader.Read = True
+                    If mReadloancode > UBound(mContractno) Then ReDim Preserve mContractno(mReadloancode * 2)
                     mContractno(mReadloancode) = mReader.Item("Contractno")
                     mReadloancode = mReadloancode + 1
                 Loop

@@ -417,6 +417,7 @@ Public Class Frm_reparcardremain
                 ReDim mContractnos(10000)
                 i = 0
                 Do While OleDbDataReader.Read
+                    If i > UBound(mContractnos) Then ReDim Preserve mContractnos(i * 2)
                     mContractnos(i) = OleDbDataReader.Item("Contractno")
                     i = i + 1
                 Loop
@@ -608,6 +609,7 @@ Public Class Frm_reparcardremain
                 ReDim mContractnos(10000)
                 i = 0
                 Do While OleDbDataReader.Read
+                    If i > UBound(mContractnos) Then ReDim Preserve mContractnos(i * 2)
                     mContractnos(i) = OleDbDataReader.Item("Contractno")
                     i = i + 1
                 Loop
