@@ -528,7 +528,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -638,7 +638,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -796,7 +796,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -907,7 +907,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd

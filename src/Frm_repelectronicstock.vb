@@ -400,7 +400,7 @@ Public Class Frm_repelectronicstock
                     ' An ARCardtype of "1" sends the customer lookup to Arcardhead, and any other
                     ' value to Loancardhead. Either way the contract number is taken from
                     ' Refproduct.
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand
@@ -516,7 +516,7 @@ Public Class Frm_repelectronicstock
                     Datatablerow1("Electronic_status") = GridView.GetFocusedRowCellValue("Electronic_status")
                     Datatablerow1("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Datatablerow1("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand
@@ -620,7 +620,7 @@ Public Class Frm_repelectronicstock
                     Datatablerow2("Electronic_status") = GridView.GetFocusedRowCellValue("Electronic_status")
                     Datatablerow2("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Datatablerow2("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand
@@ -773,7 +773,7 @@ Public Class Frm_repelectronicstock
                     Datatablerow3("Electronic_status") = GridView.GetFocusedRowCellValue("Electronic_status")
                     Datatablerow3("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Datatablerow3("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand

@@ -308,7 +308,7 @@ Public Class Frm_reppropertystock
                     ' ARCardtype "1" takes the customer name from Arcardhead; any other value
                     ' takes it from Loancardhead. Both look up Contractno = Refproduct, and only
                     ' the first matching row is used.
-                    If Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With cmd
@@ -443,7 +443,7 @@ Public Class Frm_reppropertystock
                     nrow("Landdes5") = Me.GridView.GetFocusedRowCellValue("Landdes5")
                     nrow("Refproduct") = Me.GridView.GetFocusedRowCellValue("Refproduct")
                     nrow("ARCardtype") = Me.GridView.GetFocusedRowCellValue("ARCardtype")
-                    If Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With cmd
@@ -565,7 +565,7 @@ Public Class Frm_reppropertystock
                     nrow("Landdes5") = Me.GridView.GetFocusedRowCellValue("Landdes5")
                     nrow("Refproduct") = Me.GridView.GetFocusedRowCellValue("Refproduct")
                     nrow("ARCardtype") = Me.GridView.GetFocusedRowCellValue("ARCardtype")
-                    If Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With cmd
