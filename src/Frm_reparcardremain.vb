@@ -106,7 +106,7 @@ Public Class Frm_reparcardremain
                 OleDbDataReader.Read()
                 If OleDbDataReader.HasRows = True Then
                     TxtCode1.Text = OleDbDataReader.Item("Personcode")
-                    If OleDbDataReader.Item("Personname") <> "" Then
+                    If OleDbDataReader.Item("Personname") & "" <> "" Then
                         mDes = OleDbDataReader.Item("Personname")
                     Else : mDes = ""
                     End If
@@ -126,7 +126,7 @@ Public Class Frm_reparcardremain
                 OleDbDataReader.Read()
                 If OleDbDataReader.HasRows = True Then
                     TxtCode1.Text = OleDbDataReader.Item("Zonecode")
-                    If OleDbDataReader.Item("Zonedes") <> "" Then
+                    If OleDbDataReader.Item("Zonedes") & "" <> "" Then
                         mDes = OleDbDataReader.Item("Zonedes")
                     Else : mDes = ""
                     End If

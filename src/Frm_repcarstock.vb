@@ -157,7 +157,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("Car_code"))
-                    If mydr.Item("Car_part") <> "" Then
+                    If mydr.Item("Car_part") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Car_part"))
                     Else
                         LabelDes.Text = ""
@@ -182,7 +182,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("Car_brandcode"))
-                    If mydr.Item("Car_brand") <> "" Then
+                    If mydr.Item("Car_brand") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Car_brand"))
                     Else
                         LabelDes.Text = ""
@@ -207,7 +207,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("Locationcode"))
-                    If mydr.Item("Locationdes") <> "" Then
+                    If mydr.Item("Locationdes") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Locationdes"))
                     Else
                         LabelDes.Text = ""
@@ -232,7 +232,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("IDCard"))
-                    If mydr.Item("Arname") <> "" Then
+                    If mydr.Item("Arname") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Arname"))
                     Else
                         LabelDes.Text = ""
@@ -277,7 +277,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodeend.Text = CStr(mydr.Item("Car_code"))
-                    If mydr.Item("Car_part") <> "" Then
+                    If mydr.Item("Car_part") & "" <> "" Then
                         LabelDes1.Text = CStr(mydr.Item("Car_part"))
                     Else
                         LabelDes1.Text = ""
@@ -301,7 +301,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     Txtcode3.Text = CStr(mydr.Item("Car_code"))
-                    If mydr.Item("Car_part") <> "" Then
+                    If mydr.Item("Car_part") & "" <> "" Then
                         LabelDes1.Text = CStr(mydr.Item("Car_part"))
                     Else
                         LabelDes1.Text = ""

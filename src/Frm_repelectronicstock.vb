@@ -184,7 +184,7 @@ Public Class Frm_repelectronicstock
                     TxtCodebegin.Text = MyDataReader.Item("Electronic_code")
                     ' LabelDes is hidden. It only carries the description into the condition text
                     ' printed on the report.
-                    If MyDataReader.Item("Electronic_part") <> "" Then
+                    If MyDataReader.Item("Electronic_part") & "" <> "" Then
                         LabelDes.Text = MyDataReader.Item("Electronic_part")
                     Else
                         LabelDes.Text = ""
@@ -208,7 +208,7 @@ Public Class Frm_repelectronicstock
                 MyDataReader.Read()
                 If MyDataReader.HasRows Then
                     TxtCodebegin.Text = MyDataReader.Item("Electronic_brandcode")
-                    If MyDataReader.Item("Electronic_brand") <> "" Then
+                    If MyDataReader.Item("Electronic_brand") & "" <> "" Then
                         LabelDes.Text = MyDataReader.Item("Electronic_brand")
                     Else
                         LabelDes.Text = ""
@@ -232,7 +232,7 @@ Public Class Frm_repelectronicstock
                 MyDataReader.Read()
                 If MyDataReader.HasRows Then
                     TxtCodebegin.Text = MyDataReader.Item("Locationcode")
-                    If MyDataReader.Item("Locationdes") <> "" Then
+                    If MyDataReader.Item("Locationdes") & "" <> "" Then
                         LabelDes.Text = MyDataReader.Item("Locationdes")
                     Else
                         LabelDes.Text = ""
@@ -280,7 +280,7 @@ Public Class Frm_repelectronicstock
                 MyDataReader.Read()
                 If MyDataReader.HasRows Then
                     TxtCodeend.Text = MyDataReader.Item("Electronic_code")
-                    If MyDataReader.Item("Electronic_part") <> "" Then
+                    If MyDataReader.Item("Electronic_part") & "" <> "" Then
                         LabelDes1.Text = MyDataReader.Item("Electronic_part")
                     Else
                         LabelDes1.Text = ""

@@ -161,7 +161,7 @@ Public Class Frm_repotherstock
                 mReader.Read()
                 If mReader.HasRows = True Then
                     TxtCodebegin.Text = mReader.Item("Other_brandcode")
-                    If mReader.Item("Other_brand") <> "" Then
+                    If mReader.Item("Other_brand") & "" <> "" Then
                         LabelDes.Text = mReader.Item("Other_brand")
                     Else
                         LabelDes.Text = ""

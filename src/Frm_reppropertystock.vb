@@ -160,7 +160,7 @@ Public Class Frm_reppropertystock
                 dr.Read()
                 If dr.HasRows Then
                     Me.TxtCodebegin.Text = dr.Item("Property_code")
-                    If dr.Item("Property_part") <> "" Then
+                    If dr.Item("Property_part") & "" <> "" Then
                         ' LabelDes is never made visible on this form. Its text only feeds the
                         ' condition line printed on the report.
                         Me.LabelDes.Text = dr.Item("Property_part")
@@ -187,7 +187,7 @@ Public Class Frm_reppropertystock
                 dr.Read()
                 If dr.HasRows Then
                     Me.TxtCodebegin.Text = dr.Item("Landzone")
-                    If dr.Item("Landdes") <> "" Then
+                    If dr.Item("Landdes") & "" <> "" Then
                         Me.LabelDes.Text = dr.Item("Landdes")
                     Else
                         Me.LabelDes.Text = ""

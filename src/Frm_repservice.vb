@@ -146,7 +146,7 @@ Public Class Frm_repservice
                     ' empty.
                     If myReader.HasRows Then
                         TxtCode2.Text = myReader.Item("Servicecode")
-                        If myReader.Item("Servicedes") <> "" Then
+                        If myReader.Item("Servicedes") & "" <> "" Then
                             mDes = myReader.Item("Servicedes")
                         Else
                             mDes = ""
@@ -168,7 +168,7 @@ Public Class Frm_repservice
                     myReader.Read()
                     If myReader.HasRows Then
                         TxtCode1.Text = myReader.Item("Contractno")
-                        If myReader.Item("Arname") <> "" Then
+                        If myReader.Item("Arname") & "" <> "" Then
                             ' Example: Artitle "A" and Arname "B" give "A B". A blank Arname
                             ' leaves mDes empty even when Artitle has a value.
                             mDes = myReader.Item("Artitle") & " " & myReader.Item("Arname")
@@ -192,7 +192,7 @@ Public Class Frm_repservice
                     myReader.Read()
                     If myReader.HasRows Then
                         TxtCode1.Text = myReader.Item("Servicecode")
-                        If myReader.Item("Servicedes") <> "" Then
+                        If myReader.Item("Servicedes") & "" <> "" Then
                             mDes = myReader.Item("Servicedes")
                         Else
                             mDes = ""
