@@ -234,6 +234,7 @@ Partial Public Class Frm_arcard
             ' after the old one was released. Re-saving with the same item therefore releases it
             ' and then takes it again.
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                strsql = ""
 
                 If Mid(ComboStgroup.Text, 1, 1) = "1" Then
                     strsql = "Update Electronic Set Arcardtype = '1',Electronic_stock = 'Y',Refproduct=? "
@@ -304,7 +305,7 @@ Partial Public Class Frm_arcard
                     .CommandText = strsql
                     .Connection = myConn
                     .Transaction = trans
-                    .ExecuteNonQuery()
+                    If strsql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
 

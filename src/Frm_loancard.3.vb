@@ -370,6 +370,7 @@ Partial Public Class Frm_loancard
             End With
 
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                mSql = ""
                 ' The first character of the stock group picks the stock table and its key column:
                 ' 1 Electronic by serial, 2 Car by machine number, 3 Property by ID, 4 Other by
                 ' ID. The item's Refproduct is set to the new contract number.
@@ -443,7 +444,7 @@ Partial Public Class Frm_loancard
                     .CommandText = mSql
                     .Connection = myConn
                     .Transaction = Trx
-                    .ExecuteNonQuery()
+                    If mSql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
 

@@ -231,6 +231,7 @@ Partial Public Class Frm_loancard
 
             ' With no collateral chosen, nothing is bound.
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                mSql = ""
                 If Mid(ComboStgroup.Text, 1, 1) = "1" Then
                     ' Binding marks the item as held by this contract: Arcardtype 2, stock flag Y,
                     ' and Refproduct set to the contract number.
@@ -303,7 +304,7 @@ Partial Public Class Frm_loancard
                     .CommandText = mSql
                     .Connection = myConn
                     .Transaction = trans
-                    .ExecuteNonQuery()
+                    If mSql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
 
