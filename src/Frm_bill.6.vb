@@ -51,7 +51,7 @@ Partial Public Class Frm_bill
 
         ' Paytype "01" rows reopen a range of instalments. Paytype "10" rows reopen the service
         ' lines that were settled under this receipt number.
-        For j = 0 To i
+        For j = 0 To i - 1
             If mySvCode(j) = "01" Then
                 ' An instalment is reopened by setting Status to 'N', clearing the receipt link
                 ' and resetting Totalday to 0. Item and Itemend are taken as an inclusive range.
