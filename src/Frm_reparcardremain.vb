@@ -133,6 +133,7 @@ Public Class Frm_reparcardremain
                 End If
                 OleDbDataReader.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -1332,7 +1333,7 @@ Public Class Frm_reparcardremain
             Exit Sub
         Finally
             Cursor.Current = Cursors.Default
-            myModule.myConn.Close()
+            myConn.Close()
         End Try
     End Sub
     Private Sub CalAdj(ByVal ChkDate As Date)

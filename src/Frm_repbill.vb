@@ -94,6 +94,7 @@ Public Class Frm_repbill
                 mDes = MyReader("Artitle") & " " & MyReader("Arname")
             End If
             MyReader.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()

@@ -244,6 +244,7 @@ Public Class Frm_repcarstock
                 mydr.Close()
             End If
 
+            myConn.Close()
         Catch ex As Exception
             ' On failure the connection is closed, and the boxes keep whatever they held.
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -312,6 +313,7 @@ Public Class Frm_repcarstock
                 End If
                 mydr.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()

@@ -172,6 +172,7 @@ Public Class Frm_repotherstock
                 End If
                 mReader.Close()
             End If
+            myConn.Close()
         Catch Excep As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & Excep.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()

@@ -198,6 +198,7 @@ Public Class Frm_reppropertystock
                 End If
                 dr.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' After an error the connection is closed; PrintData reopens it before going on.
