@@ -180,11 +180,11 @@ Public Class Frm_docno
                 mTran.Rollback()
             Catch
             End Try
+            Exit Sub
         Finally
             myConn.Close()
         End Try
-        ' This runs after both success and failure. A failed save shows only the message box
-        ' before the form closes.
+        ' This runs only after a successful save, so the form stays open when a save fails.
         Me.Close()
     End Sub
 
