@@ -359,6 +359,7 @@ Partial Public Class Frm_arcard
             mChkLoop = True
             myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", _
             MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -588,6 +589,7 @@ Partial Public Class Frm_arcard
 
             myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", _
             MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()

@@ -552,6 +552,7 @@ Partial Public Class Frm_billtax
             mChkLoop = True
             myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
