@@ -229,6 +229,7 @@ Public Class AdminTests
             Assert.StartsWith("ไม่สามารถจัดการข้อมูล เนื่องจาก", ui.Messages.Last())
             Assert.Equal({"บริษัท ตัวอย่าง จำกัด,0"}, Rows("Select Companyname,Finetype1 From Company,Fineformula"))
             Assert.Equal("บริษัท ตัวอย่าง จำกัด", myCompanyName)
+            Assert.Same(f, Opened("Frm_company")) ' the edits stay on screen to be put right
         End Using
     End Sub
 

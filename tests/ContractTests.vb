@@ -210,6 +210,11 @@ Public Class ContractTests
             Assert.Equal(12, rows.Count)
             Assert.Equal({#1/31/2027#, #2/28/2027#, #3/31/2027#}, {rows(0)("Dateline"), rows(1)("Dateline"), rows(2)("Dateline")})
             Assert.Equal({91666.67D, 0D}, {Math.Round(CDec(rows(0)("Loan_remain")), 2), CDec(rows(11)("All_remain"))})
+            ' Passing through the interest type again keeps a payment type it still offers.
+            f.TabControl1.SelectedTab = f.TabPage1
+            f.ComboPaymenttype.SelectedIndex = 1
+            f.ComboInteresttype.Focus() : f.TxtLoan.Focus()
+            Assert.Equal("3 = ปี", f.ComboPaymenttype.Text)
         End Using
     End Sub
 

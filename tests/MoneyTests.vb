@@ -103,6 +103,16 @@ Public Class MoneyTests
             f.ToolStripDel.PerformClick()
             Assert.Equal("2", Query("Select Billstatus From Billtaxhead").Rows(0)(0))
             Assert.Equal({"", "", ""}, Query("Select Refdoctax From Arcarddetail Order By Item").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            ' A fine row moved onto an instalment not yet late bills that instalment as no fine.
+            f.TxtContractno.Text = "C001"
+            f.TxtContractno.Focus() : f.TxtComments.Focus()
+            f.BtnCalmoney.PerformClick()
+            Dim d = f.GridViewDetail
+            d.MoveFirst() : d.MoveNext()
+            Assert.StartsWith("02", CStr(d.GetFocusedRowCellValue("Paytype")))
+            d.SetFocusedRowCellValue(d.Columns("Item"), 3)
+            d.SetFocusedRowCellValue(d.Columns("Itemend"), 3)
+            Assert.Equal(2000D, f.TxtTotalpay.Value)
         End Using
     End Sub
     <Fact>
@@ -218,6 +228,10 @@ Public Class MoneyTests
             Assert.Equal(1, StiReport.LastReport.Tables("Appoint").Rows.Count)
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Appoint").Rows.Count)
+            ' A number typed after an automatic one is kept.
+            f.TxtDocno.Text = "AP-HAND"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("AP-HAND", Query("Select Docno From Appoint").Rows(0)(0))
         End Using
     End Sub
     <Fact>

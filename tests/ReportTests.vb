@@ -280,6 +280,10 @@ Public Class ReportTests
             Range(f, #1/1/2027#, #1/31/2027#)
             Assert.Null(Click(f.ToolStripPrint))
             Assert.Equal({NoData}, ui.Messages.ToArray())
+            ' A payment in the range counts though a later one falls outside it.
+            Exec("INSERT INTO Loancarddetail VALUES ('LN-001',2,'2027-01-03 00:00:00','RF-004',31,45000,900,5000,900,40000,0,40000)")
+            Range(f, #12/1/2026#, #12/31/2026#)
+            Assert.Equal({"LN-001|5000|45000"}, Rows(Click(f.ToolStripPrint), "View_loancard", "Contractnos", "Loan_pays", "Totalremains"))
         End Using
     End Sub
 
