@@ -128,8 +128,7 @@ Public Class Frm_seekbill
             ' Both values go back through shared fields, and the form closes only after both are
             ' set.
             myFormParameterStrA = CType(GridView.GetFocusedRowCellValue("RefNo"), String)
-            Dim docnoValue As Object = GridView.GetFocusedRowCellValue("Docno")
-            myFormParameterStrB = If(IsDBNull(docnoValue), "", CType(docnoValue, String))
+            myFormParameterStrB = "" & GridView.GetFocusedRowCellValue("Docno")
             Me.Close()
         Catch ex As Exception
         End Try
