@@ -46,6 +46,16 @@ Partial Public Class Frm_arcard
             If myRunDoc = "Y" Then
 
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    mySql = "Update Docno Set Arcarddocrun=Arcarddocrun"
+                    With myComm
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTrans
+                        .ExecuteNonQuery()
+                    End With
                     mySql = "Select * From Docno"
                     With myComm
                         .CommandType = CommandType.Text
@@ -131,6 +141,7 @@ Partial Public Class Frm_arcard
             End With
 
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                mySql = ""
 
                 If Mid(ComboStgroup.Text, 1, 1) = "1" Then
                     mySql = "Update Electronic Set Arcardtype = '1',Electronic_stock = 'Y',Refproduct='" & SqlText(TxtContractno.Text) & "' "
@@ -185,7 +196,7 @@ Partial Public Class Frm_arcard
                     .CommandText = mySql
                     .Connection = myConn
                     .Transaction = myTrans
-                    .ExecuteNonQuery()
+                    If mySql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
             'Card
@@ -286,6 +297,7 @@ Partial Public Class Frm_arcard
             '-----------------------------------------------------------------------------
             SaveLog("A", myTrans)
             myTrans.Commit()
+            mChkrundoc = "N"
             '-----------------------------------------------------------------------------
             If myClearText = "Y" Then ClearText()
 

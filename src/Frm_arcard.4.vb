@@ -234,6 +234,7 @@ Partial Public Class Frm_arcard
             ' after the old one was released. Re-saving with the same item therefore releases it
             ' and then takes it again.
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                strsql = ""
 
                 If Mid(ComboStgroup.Text, 1, 1) = "1" Then
                     strsql = "Update Electronic Set Arcardtype = '1',Electronic_stock = 'Y',Refproduct=? "
@@ -304,7 +305,7 @@ Partial Public Class Frm_arcard
                     .CommandText = strsql
                     .Connection = myConn
                     .Transaction = trans
-                    .ExecuteNonQuery()
+                    If strsql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
 
@@ -400,7 +401,7 @@ Partial Public Class Frm_arcard
             GridViewSecure.MoveFirst()
             For I As Integer = 0 To GridViewSecure.RowCount - 1
                 ' Rows with a blank guarantor ID are not saved.
-                If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                If ("" & GridViewSecure.GetFocusedRowCellValue("SecuID")) <> "" Then
                     strsql = "INSERT INTO Arcardsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
                     strsql &= " Values (?,"
                     strsql &= "?,"

@@ -180,11 +180,11 @@ Public Class Frm_docno
                 mTran.Rollback()
             Catch
             End Try
+            Exit Sub
         Finally
             myConn.Close()
         End Try
-        ' This runs after both success and failure. A failed save shows only the message box
-        ' before the form closes.
+        ' This runs only after a successful save, so the form stays open when a save fails.
         Me.Close()
     End Sub
 
@@ -235,6 +235,7 @@ Public Class Frm_docno
                     myConn.Close()
                 End If
             End With
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()

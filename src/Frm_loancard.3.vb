@@ -105,8 +105,8 @@ Partial Public Class Frm_loancard
         Dim mSql As String
 
         Try
-            myConn = New OleDb.OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDb.OleDbConnection(myStrConn)
             myConn.Open()
 
             ' Selecting the contract number 'Blank' is meant to return no rows, which yields empty
@@ -261,6 +261,16 @@ Partial Public Class Frm_loancard
 
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    mSql = "Update Docno Set Loancarddocrun=Loancarddocrun"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mSql
+                        .Connection = myConn
+                        .Transaction = Trx
+                        .ExecuteNonQuery()
+                    End With
                     mSql = "Select * From Docno"
 
                     With myCmd
@@ -360,6 +370,7 @@ Partial Public Class Frm_loancard
             End With
 
             If Trim(TxtRefproduct.Text).Length > 0 Then
+                mSql = ""
                 ' The first character of the stock group picks the stock table and its key column:
                 ' 1 Electronic by serial, 2 Car by machine number, 3 Property by ID, 4 Other by
                 ' ID. The item's Refproduct is set to the new contract number.
@@ -433,7 +444,7 @@ Partial Public Class Frm_loancard
                     .CommandText = mSql
                     .Connection = myConn
                     .Transaction = Trx
-                    .ExecuteNonQuery()
+                    If mSql.Length > 0 Then .ExecuteNonQuery()
                 End With
             End If
 
@@ -505,6 +516,7 @@ Partial Public Class Frm_loancard
             '-----------------------------------------------------------------------------
             SaveLog("A", Trx)
             Trx.Commit()
+            mChkrundoc = "N"
             ' When the form is not cleared, the saved number stays in the box, and the next save
             ' finds the row and goes to EditData.
             If myClearText = "Y" Then ClearText()

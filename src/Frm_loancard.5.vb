@@ -110,6 +110,7 @@ Partial Public Class Frm_loancard
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            mChkLoop = True
             myConn.Close()
         End Try
     End Sub
@@ -392,6 +393,7 @@ Partial Public Class Frm_loancard
             End If
             myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
@@ -443,6 +445,7 @@ Partial Public Class Frm_loancard
             End If
             myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
@@ -496,6 +499,7 @@ Partial Public Class Frm_loancard
             End If
             myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try

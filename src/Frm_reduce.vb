@@ -195,6 +195,7 @@ Public Class Frm_reduce
             myTrans.Commit()
 
             ' A reload reads the table back from the database, sorted by Item.
+            myConn.Close()
             If myClearText = "Y" Then ClearText()
 
         Catch ex As Exception
@@ -287,6 +288,7 @@ Public Class Frm_reduce
             myConn.Close()
 
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         End Try

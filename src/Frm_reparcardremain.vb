@@ -106,7 +106,7 @@ Public Class Frm_reparcardremain
                 OleDbDataReader.Read()
                 If OleDbDataReader.HasRows = True Then
                     TxtCode1.Text = OleDbDataReader.Item("Personcode")
-                    If OleDbDataReader.Item("Personname") <> "" Then
+                    If OleDbDataReader.Item("Personname") & "" <> "" Then
                         mDes = OleDbDataReader.Item("Personname")
                     Else : mDes = ""
                     End If
@@ -126,13 +126,14 @@ Public Class Frm_reparcardremain
                 OleDbDataReader.Read()
                 If OleDbDataReader.HasRows = True Then
                     TxtCode1.Text = OleDbDataReader.Item("Zonecode")
-                    If OleDbDataReader.Item("Zonedes") <> "" Then
+                    If OleDbDataReader.Item("Zonedes") & "" <> "" Then
                         mDes = OleDbDataReader.Item("Zonedes")
                     Else : mDes = ""
                     End If
                 End If
                 OleDbDataReader.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -229,6 +230,7 @@ Public Class Frm_reparcardremain
                 ReDim mContractnos(10000)
                 i = 0
                 Do While OleDbDataReader.Read
+                    If i > UBound(mContractnos) Then ReDim Preserve mContractnos(i * 2)
                     mContractnos(i) = OleDbDataReader.Item("Contractno")
                     i = i + 1
                 Loop
@@ -416,6 +418,7 @@ Public Class Frm_reparcardremain
                 ReDim mContractnos(10000)
                 i = 0
                 Do While OleDbDataReader.Read
+                    If i > UBound(mContractnos) Then ReDim Preserve mContractnos(i * 2)
                     mContractnos(i) = OleDbDataReader.Item("Contractno")
                     i = i + 1
                 Loop
@@ -607,6 +610,7 @@ Public Class Frm_reparcardremain
                 ReDim mContractnos(10000)
                 i = 0
                 Do While OleDbDataReader.Read
+                    If i > UBound(mContractnos) Then ReDim Preserve mContractnos(i * 2)
                     mContractnos(i) = OleDbDataReader.Item("Contractno")
                     i = i + 1
                 Loop
@@ -1329,7 +1333,7 @@ Public Class Frm_reparcardremain
             Exit Sub
         Finally
             Cursor.Current = Cursors.Default
-            myModule.myConn.Close()
+            myConn.Close()
         End Try
     End Sub
     Private Sub CalAdj(ByVal ChkDate As Date)

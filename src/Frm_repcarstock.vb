@@ -157,7 +157,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("Car_code"))
-                    If mydr.Item("Car_part") <> "" Then
+                    If mydr.Item("Car_part") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Car_part"))
                     Else
                         LabelDes.Text = ""
@@ -182,7 +182,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("Car_brandcode"))
-                    If mydr.Item("Car_brand") <> "" Then
+                    If mydr.Item("Car_brand") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Car_brand"))
                     Else
                         LabelDes.Text = ""
@@ -207,7 +207,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("Locationcode"))
-                    If mydr.Item("Locationdes") <> "" Then
+                    If mydr.Item("Locationdes") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Locationdes"))
                     Else
                         LabelDes.Text = ""
@@ -232,7 +232,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodebegin.Text = CStr(mydr.Item("IDCard"))
-                    If mydr.Item("Arname") <> "" Then
+                    If mydr.Item("Arname") & "" <> "" Then
                         LabelDes.Text = CStr(mydr.Item("Arname"))
                     Else
                         LabelDes.Text = ""
@@ -244,6 +244,7 @@ Public Class Frm_repcarstock
                 mydr.Close()
             End If
 
+            myConn.Close()
         Catch ex As Exception
             ' On failure the connection is closed, and the boxes keep whatever they held.
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -277,7 +278,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     TxtCodeend.Text = CStr(mydr.Item("Car_code"))
-                    If mydr.Item("Car_part") <> "" Then
+                    If mydr.Item("Car_part") & "" <> "" Then
                         LabelDes1.Text = CStr(mydr.Item("Car_part"))
                     Else
                         LabelDes1.Text = ""
@@ -301,7 +302,7 @@ Public Class Frm_repcarstock
                 mydr.Read()
                 If mydr.HasRows = True Then
                     Txtcode3.Text = CStr(mydr.Item("Car_code"))
-                    If mydr.Item("Car_part") <> "" Then
+                    If mydr.Item("Car_part") & "" <> "" Then
                         LabelDes1.Text = CStr(mydr.Item("Car_part"))
                     Else
                         LabelDes1.Text = ""
@@ -312,6 +313,7 @@ Public Class Frm_repcarstock
                 End If
                 mydr.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
@@ -409,7 +411,7 @@ Public Class Frm_repcarstock
                     ' other value reads Loancardhead. Either way Arnames is Artitle, a space and
                     ' Arname, so title "A" and name "B" give "A B". No matching contract gives an
                     ' empty string.
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -528,7 +530,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -638,7 +640,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -744,11 +746,10 @@ Public Class Frm_repcarstock
                 myConn.Close()
             End If
 
-            ' This lookup runs for every report, before the RadioButton5 test. ShowData1 only
-            ' writes fields when RadioButton4 or RadioButton5 is checked. With a non-empty
-            ' Txtcode3 it still closes and reopens myConn whichever report is chosen.
-            If Txtcode3.Text = "" Then LabelDes1.Text = "" Else ShowData1(Txtcode3.Text)
             If RadioButton5.Checked = True Then '// เลขทะเบียน
+                ' This lookup runs only for the plate report. With a non-empty Txtcode3 it
+                ' closes and reopens myConn, and the reopen below follows it.
+                If Txtcode3.Text = "" Then LabelDes1.Text = "" Else ShowData1(Txtcode3.Text)
                 myReportPath = myModule.myReportPath & "\Rep_carstockbyregno.mrt"
 
                 With myConn
@@ -797,7 +798,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd
@@ -908,7 +909,7 @@ Public Class Frm_repcarstock
                     Row("Car_gegis") = GridView.GetFocusedRowCellValue("Car_gegis")
                     Row("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Row("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then  'กรณี เอาชื่อ Artitle + Arname เลย กับกรณีไม่ใช่1
                         sql = "Select  *  From Arcardhead "
                         sql = sql & " Where Contractno=? "
                         With cmd

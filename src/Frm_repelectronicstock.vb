@@ -184,7 +184,7 @@ Public Class Frm_repelectronicstock
                     TxtCodebegin.Text = MyDataReader.Item("Electronic_code")
                     ' LabelDes is hidden. It only carries the description into the condition text
                     ' printed on the report.
-                    If MyDataReader.Item("Electronic_part") <> "" Then
+                    If MyDataReader.Item("Electronic_part") & "" <> "" Then
                         LabelDes.Text = MyDataReader.Item("Electronic_part")
                     Else
                         LabelDes.Text = ""
@@ -208,7 +208,7 @@ Public Class Frm_repelectronicstock
                 MyDataReader.Read()
                 If MyDataReader.HasRows Then
                     TxtCodebegin.Text = MyDataReader.Item("Electronic_brandcode")
-                    If MyDataReader.Item("Electronic_brand") <> "" Then
+                    If MyDataReader.Item("Electronic_brand") & "" <> "" Then
                         LabelDes.Text = MyDataReader.Item("Electronic_brand")
                     Else
                         LabelDes.Text = ""
@@ -232,7 +232,7 @@ Public Class Frm_repelectronicstock
                 MyDataReader.Read()
                 If MyDataReader.HasRows Then
                     TxtCodebegin.Text = MyDataReader.Item("Locationcode")
-                    If MyDataReader.Item("Locationdes") <> "" Then
+                    If MyDataReader.Item("Locationdes") & "" <> "" Then
                         LabelDes.Text = MyDataReader.Item("Locationdes")
                     Else
                         LabelDes.Text = ""
@@ -243,6 +243,7 @@ Public Class Frm_repelectronicstock
                 End If
                 MyDataReader.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -280,7 +281,7 @@ Public Class Frm_repelectronicstock
                 MyDataReader.Read()
                 If MyDataReader.HasRows Then
                     TxtCodeend.Text = MyDataReader.Item("Electronic_code")
-                    If MyDataReader.Item("Electronic_part") <> "" Then
+                    If MyDataReader.Item("Electronic_part") & "" <> "" Then
                         LabelDes1.Text = MyDataReader.Item("Electronic_part")
                     Else
                         LabelDes1.Text = ""
@@ -291,6 +292,7 @@ Public Class Frm_repelectronicstock
                 End If
                 MyDataReader.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -400,7 +402,7 @@ Public Class Frm_repelectronicstock
                     ' An ARCardtype of "1" sends the customer lookup to Arcardhead, and any other
                     ' value to Loancardhead. Either way the contract number is taken from
                     ' Refproduct.
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand
@@ -516,7 +518,7 @@ Public Class Frm_repelectronicstock
                     Datatablerow1("Electronic_status") = GridView.GetFocusedRowCellValue("Electronic_status")
                     Datatablerow1("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Datatablerow1("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand
@@ -620,7 +622,7 @@ Public Class Frm_repelectronicstock
                     Datatablerow2("Electronic_status") = GridView.GetFocusedRowCellValue("Electronic_status")
                     Datatablerow2("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Datatablerow2("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand
@@ -773,7 +775,7 @@ Public Class Frm_repelectronicstock
                     Datatablerow3("Electronic_status") = GridView.GetFocusedRowCellValue("Electronic_status")
                     Datatablerow3("Refproduct") = GridView.GetFocusedRowCellValue("Refproduct")
                     Datatablerow3("ARCardtype") = GridView.GetFocusedRowCellValue("ARCardtype")
-                    If GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         SqlCommand = "Select  *  From Arcardhead "
                         SqlCommand &= " Where Contractno=? "
                         With MyCommand

@@ -160,7 +160,7 @@ Public Class Frm_reppropertystock
                 dr.Read()
                 If dr.HasRows Then
                     Me.TxtCodebegin.Text = dr.Item("Property_code")
-                    If dr.Item("Property_part") <> "" Then
+                    If dr.Item("Property_part") & "" <> "" Then
                         ' LabelDes is never made visible on this form. Its text only feeds the
                         ' condition line printed on the report.
                         Me.LabelDes.Text = dr.Item("Property_part")
@@ -187,7 +187,7 @@ Public Class Frm_reppropertystock
                 dr.Read()
                 If dr.HasRows Then
                     Me.TxtCodebegin.Text = dr.Item("Landzone")
-                    If dr.Item("Landdes") <> "" Then
+                    If dr.Item("Landdes") & "" <> "" Then
                         Me.LabelDes.Text = dr.Item("Landdes")
                     Else
                         Me.LabelDes.Text = ""
@@ -198,6 +198,7 @@ Public Class Frm_reppropertystock
                 End If
                 dr.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' After an error the connection is closed; PrintData reopens it before going on.
@@ -308,7 +309,7 @@ Public Class Frm_reppropertystock
                     ' ARCardtype "1" takes the customer name from Arcardhead; any other value
                     ' takes it from Loancardhead. Both look up Contractno = Refproduct, and only
                     ' the first matching row is used.
-                    If Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With cmd
@@ -443,7 +444,7 @@ Public Class Frm_reppropertystock
                     nrow("Landdes5") = Me.GridView.GetFocusedRowCellValue("Landdes5")
                     nrow("Refproduct") = Me.GridView.GetFocusedRowCellValue("Refproduct")
                     nrow("ARCardtype") = Me.GridView.GetFocusedRowCellValue("ARCardtype")
-                    If Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With cmd
@@ -565,7 +566,7 @@ Public Class Frm_reppropertystock
                     nrow("Landdes5") = Me.GridView.GetFocusedRowCellValue("Landdes5")
                     nrow("Refproduct") = Me.GridView.GetFocusedRowCellValue("Refproduct")
                     nrow("ARCardtype") = Me.GridView.GetFocusedRowCellValue("ARCardtype")
-                    If Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
+                    If "" & Me.GridView.GetFocusedRowCellValue("ARCardtype") = "1" Then
                         mSQL = "Select  *  From Arcardhead "
                         mSQL &= " Where Contractno=? "
                         With cmd

@@ -47,9 +47,6 @@ Public Class Frm_seekbill
     Private Sub SeekData()
         Dim strSQL As String = ""
         Dim myCommand As New OleDb.OleDbCommand
-        If myConn.State = ConnectionState.Open Then myConn.Close()
-        myConn.ConnectionString = myStrConn
-        myConn.Open()
 
         If RadioButton1.Checked = True Then
             ' Dates go into the SQL text through SeekDate rather than as parameters, so this mode
@@ -131,7 +128,7 @@ Public Class Frm_seekbill
             ' Both values go back through shared fields, and the form closes only after both are
             ' set.
             myFormParameterStrA = CType(GridView.GetFocusedRowCellValue("RefNo"), String)
-            myFormParameterStrB = CType(GridView.GetFocusedRowCellValue("Docno"), String)
+            myFormParameterStrB = "" & GridView.GetFocusedRowCellValue("Docno")
             Me.Close()
         Catch ex As Exception
         End Try

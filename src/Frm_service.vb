@@ -149,8 +149,8 @@ Public Class Frm_service
         Dim mySql As String
         Dim myDs As DataSet
         Try
-            myConn = New OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDbConnection(myStrConn)
             myConn.Open()
             ' Fetches Servicedetail rows for the document number Blank so the grid is bound to the
             ' table's columns before the blank rows are added. This assigns a new OleDbConnection
@@ -279,6 +279,16 @@ Public Class Frm_service
             ' Servicedocref & RunDigit(42) and stores 42.
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Writing the counter row first takes a write lock on it, so another save
+                    ' waits here until this transaction ends before it reads the counter.
+                    mySql = "Update Docno Set Servicedocrun=Servicedocrun"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTrans
+                        .ExecuteNonQuery()
+                    End With
                     mySql = "Select * From Docno"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -367,6 +377,7 @@ Public Class Frm_service
             GridViewDetail.MoveFirst()
             SaveLog("A", myTrans)
             myTrans.Commit()
+            mChkrundoc = "N"
             If myClearText = "Y" Then ClearText()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
