@@ -184,9 +184,8 @@ Partial Public Class Frm_car
         Try
             ' myConn is replaced with a new connection here, so later code that reconfigures
             ' myConn works on this object.
-            If myConn IsNot Nothing Then myConn.Close()
-            myConn = New OleDbConnection(myStrConn)
             If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn = New OleDbConnection(myStrConn)
             myConn.Open()
             mySql = "Select * From Caraccs Where Car_machineno='Blank'"
             MyadapterCaraccs = New OleDbDataAdapter(mySql, myConn)
