@@ -472,12 +472,7 @@ Partial Public Class Frm_billtax
         TxtDocno.Focus()
     End Sub
 
-    ''' <summary>
-    ''' This handler also runs when TxtContractno loses focus, next to TxtContractno_Leave. Leaving
-    ''' the contract box therefore reloads the invoice from TxtDocno as well, and the invoice's
-    ''' stored customer fields can replace the ones just read from the card.
-    ''' </summary>
-    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave, TxtContractno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ShowBill(TxtDocno.Text)
     End Sub
 

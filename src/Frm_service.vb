@@ -817,11 +817,7 @@ Public Class Frm_service
         TxtDocno.Focus()
     End Sub
 
-    ''' <summary>
-    ''' This also handles TxtContractno.Leave, so leaving the contract box runs both ShowArcard and
-    ''' a reload by TxtDocno.
-    ''' </summary>
-    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtContractno.Leave, TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ShowService(TxtDocno.Text)
     End Sub
     Private Sub ShowService(ByVal SeekCode As String)

@@ -18,6 +18,13 @@ Public Class MoneyTests
         Next
     End Sub
 
+    ' Contract C002 of customer 2222, a head only.
+    Private Shared Sub SecondContract()
+        Exec("Insert Into Arhistory (IDCard,Artitle,Arname,Araddr1,Araddr2,Artel) Values ('2222','นาง','สมหญิง ใจงาม','','','')")
+        Exec("Insert Into Arcardhead (Contractno,Days,IDCard,Artitle,Arname,Artype,Cardstatus,Stgroup,Taxtype,Taxrate,Loan_pay,Interres_pay,Vat_pay,Pay,Payround,Finetype) " &
+             "Values ('C002',?,'2222','นาง','สมหญิง ใจงาม','Y','1','2','3',0,900,100,0,1000,1000,'2')", CheckDate(Today))
+    End Sub
+
     ' Opens a receipt on C001 and lets the screen work out what is due.
     Private Shared Function NewReceipt(Optional ByVal quickBar As Boolean = False) As Frm_bill
         If quickBar Then Main.BtnQ3.PerformClick() Else Main.ToolsBtnBill.PerformClick()
@@ -96,6 +103,14 @@ Public Class MoneyTests
             f.ToolStripSave.PerformClick()
             Assert.Equal("แก้ไขแล้ว", Query("Select Comments From Billtaxhead").Rows(0)(0))
             Assert.Equal(2, CInt(Query("Select Count(*) From Billtaxdetail").Rows(0)(0)))
+            ' A found invoice moved onto another contract keeps the new contract and its edited rows when the box is left.
+            SecondContract()
+            ui.OnForm("Frm_seekbilltax", find)
+            f.BtnSeekDoc.PerformClick()
+            f.TxtContractno.Focus() : f.TxtContractno.Text = "C002"
+            f.BtnDeleteDatail.PerformClick()
+            f.TxtComments.Focus()
+            Assert.Equal({"C002", "สมหญิง ใจงาม", "1"}, {f.TxtContractno.Text, f.TxtArname.Text, CStr(f.GridViewDetail.RowCount)})
             ui.OnForm("Frm_seekbilltax", find)
             f.BtnSeekDoc.PerformClick()
             f.ToolStripPrint.PerformClick()
@@ -186,6 +201,11 @@ Public Class MoneyTests
             Assert.Equal("SV00001", f.TxtDocno.Text)
             f.ToolStripPrint.PerformClick()
             Assert.Equal(1, StiReport.LastReport.Tables("View_service").Rows.Count)
+            ' A found job moved onto another contract keeps the new contract when the box is left.
+            SecondContract()
+            f.TxtContractno.Focus() : f.TxtContractno.Text = "C002"
+            f.TxtDocno.Focus()
+            Assert.Equal({"C002", "สมหญิง ใจงาม"}, {f.TxtContractno.Text, f.TxtArname.Text})
             f.ToolStripDel.PerformClick()
             Assert.Equal(0, Query("Select * From Servicehead").Rows.Count + Query("Select * From Servicedetail").Rows.Count)
         End Using
