@@ -56,13 +56,6 @@ Public Class Frm_seekservice
         Dim AdapterB As OleDbDataAdapter  'ประกาศ Adapter
         Dim myDataSet As DataSet     'ประกาศตัวแปร myDataSet
 
-        Try
-        If myConn.State = ConnectionState.Open Then myConn.Close()
-        myConn.ConnectionString = myStrConn
-        ' myConn is shared, and its ConnectionString can only be set while it is closed, so any
-        ' open connection is closed first.
-        myConn.Open()
-
         If RadioButton1.Checked Then
             mySQL = "Select * From Servicehead Where Arname Like ? "
             mySQL += " Order By Docno"
@@ -96,6 +89,7 @@ Public Class Frm_seekservice
         End If
 
 
+        Try
             'เปิดการเชื่อมต่อฐานข้อมูล
             If myConn.State = ConnectionState.Open Then myConn.Close()
             myConn.ConnectionString = myStrConn
